@@ -1,0 +1,8 @@
+''' <summary>
+''' Values follow declaration order, so Allow is 0 and Deny is 1.
+''' </summary>
+<Serializable()> _
+Public Enum ApplicationTargetAction
+  Allow
+  Deny
+End Enum

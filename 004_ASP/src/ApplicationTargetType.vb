@@ -1,0 +1,8 @@
+''' <summary>
+''' Values follow declaration order: ActiveDirectoryUserGroup 0, MachineName 1.
+''' </summary>
+<Serializable()> _
+Public Enum ApplicationTargetType
+  ActiveDirectoryUserGroup
+  MachineName
+End Enum

@@ -1,0 +1,8 @@
+''' <summary>
+''' Values follow declaration order, so Any is 0, x86 is 1 and x64 is 2.
+''' </summary>
+Public Enum ArchitectureType
+  Any
+  x86
+  x64
+End Enum

@@ -1,0 +1,9 @@
+''' <summary>
+''' None is 0, and it is also the default ProductLine of a new License.
+''' </summary>
+Public Enum ProductLine
+  None
+  XIAAutomation
+  XIALinks
+  XIAConfiguration
+End Enum
