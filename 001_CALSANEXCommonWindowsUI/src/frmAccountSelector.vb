@@ -237,7 +237,7 @@ Friend Class frmAccountSelector
 
         Dim SelectedAccount As String
 
-        SelectedAccount = frmAccountLocations.ShowDialog()
+        SelectedAccount = New frmAccountLocations().ShowDialog()
 
         ' Nothing leaves the current source and list unchanged.
         If Not SelectedAccount Is Nothing Then
