@@ -5,11 +5,16 @@ set -uo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
 dotnet build XIALinks.slnx -nologo -v q || exit 1
+# The server the tests call: its own site folder, started fresh.
+rm -rf .test-site
+XIA_SITE=$PWD/.test-site ./start-server.sh 8091 || exit 1
+trap 'XIA_SITE=$PWD/.test-site ./start-server.sh stop' EXIT
+export XIA_SERVER_URL=http://127.0.0.1:8091/linksservice.asmx
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 OUT=$(mktemp)
 xvfb-run -a mono "$RUNNER" tests/*/bin/Debug/XIA.Tests.*.dll -noappdomain -parallel none 2>&1 | tee "$OUT"
 total=0; failed=0
-while read -r t f e; do total=$((total + t)); failed=$((failed + f + e)); done < <(sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\),.*/\1 \3 \2/p' "$OUT" | grep -v '^$')
+while read -r t f e; do total=$((total + t)); failed=$((failed + f + e)); done < <(sed -n 's/.*Total: *\([0-9]*\), Errors: *\([0-9]*\), Failed: *\([0-9]*\),.*/\1 \3 \2/p' "$OUT" | grep -v '^$')
 rm -f "$OUT"
 echo "$((total - failed)) passed, $failed failed"
 [ "$total" -gt 0 ] && [ "$failed" -eq 0 ]

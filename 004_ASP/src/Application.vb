@@ -3,6 +3,7 @@ Imports System.Collections.ObjectModel
 Imports System.Security
 Imports CALSANEX.XIA.Support
 
+Namespace CALSANEX.XIA.Support.Components.Links
 ''' <summary>
 ''' The Application Configuration object that holds all information about an application configured within the system
 ''' </summary>
@@ -67,3 +68,4 @@ Public Class ClientApplication
 
 
 End Class
+End Namespace

@@ -1,6 +1,7 @@
 Imports Microsoft.VisualBasic
 Imports System.Collections.Generic
 
+Namespace CALSANEX.XIA.Support.Components.Links
 ''' <summary>
 ''' Defines the networks from which the application can be accessed
 ''' </summary>
@@ -18,3 +19,4 @@ Public Class NetworkAddress
     Public Address As String
     Public SubnetMask As String
 End Class
+End Namespace

@@ -1,5 +1,6 @@
 Imports Microsoft.VisualBasic
 
+Namespace CALSANEX.XIA.Support.Components.Links
 ''' <summary>
 ''' Holds the targets for the application
 ''' </summary>
@@ -45,3 +46,4 @@ Public Class ClientRequirements
     End Property
 
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace CALSANEX.XIA.Support.Components.Links
 ''' <summary>
 ''' Values follow declaration order, so Allow is 0 and Deny is 1.
 ''' </summary>
@@ -6,3 +7,4 @@ Public Enum ApplicationTargetAction
   Allow
   Deny
 End Enum
+End Namespace

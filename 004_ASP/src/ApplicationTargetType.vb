@@ -1,3 +1,4 @@
+Namespace CALSANEX.XIA.Support.Components.Links
 ''' <summary>
 ''' Values follow declaration order: ActiveDirectoryUserGroup 0, MachineName 1.
 ''' </summary>
@@ -6,3 +7,4 @@ Public Enum ApplicationTargetType
   ActiveDirectoryUserGroup
   MachineName
 End Enum
+End Namespace

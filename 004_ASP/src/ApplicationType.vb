@@ -1,3 +1,4 @@
+Namespace CALSANEX.XIA.Support.Components.Links
 ''' <summary>
 ''' Values follow declaration order: StandardFileOrApplication 0, Directory 1, WebSite 2.
 ''' </summary>
@@ -9,3 +10,4 @@ Public Enum ApplicationType
   WebSite
 
 End Enum
+End Namespace

@@ -1,6 +1,7 @@
 Imports Microsoft.VisualBasic
 Imports System.Collections.ObjectModel
 
+Namespace CALSANEX.XIA.Support.Components.Links
 ''' <summary>
 ''' Collection that holds all applications
 ''' </summary>
@@ -59,3 +60,4 @@ Public Class Applications
     End Sub
 
 End Class
+End Namespace

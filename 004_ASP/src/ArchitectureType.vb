@@ -1,3 +1,4 @@
+Namespace CALSANEX.XIA.Support.Components.Links
 ''' <summary>
 ''' Values follow declaration order, so Any is 0, x86 is 1 and x64 is 2.
 ''' </summary>
@@ -6,3 +7,4 @@ Public Enum ArchitectureType
   x86
   x64
 End Enum
+End Namespace

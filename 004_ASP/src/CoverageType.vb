@@ -1,3 +1,4 @@
+Namespace CALSANEX.XIA.Support
 ''' <summary>
 ''' None is 0, and it is also the default CoverageType of a new License.
 ''' </summary>
@@ -7,3 +8,4 @@ Public Enum CoverageType
   MachineName
   DomainName
 End Enum
+End Namespace

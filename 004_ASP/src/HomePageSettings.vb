@@ -1,5 +1,6 @@
 Imports Microsoft.VisualBasic
 
+Namespace CALSANEX.XIA.Support.Components.Links
 ''' <summary>
 ''' Contains configuration properties controlling the appearance of the home page
 ''' </summary>
@@ -21,3 +22,4 @@ Public Class HomePageSettings
     Public Height As Integer = 500
     Public ExpandAllSections As Boolean = False
 End Class
+End Namespace

@@ -1,3 +1,4 @@
+Namespace CALSANEX.XIA.Support
 <Serializable()> _
 Public Class License
   Public GeneratedDate As Date = Date.Now
@@ -20,3 +21,4 @@ Public Class License
   Public LicenseMessage As String = ""
 
 End Class
+End Namespace

@@ -5,6 +5,7 @@ Imports System.Security.Cryptography.Xml
 Imports System.DirectoryServices
 Imports System.Xml
 
+Namespace CALSANEX.XIA.Support
 Public Class LicenseFile
 
   Public CustomerName As String = ""
@@ -85,3 +86,4 @@ Public Class LicenseFile
   End Sub
 
 End Class
+End Namespace

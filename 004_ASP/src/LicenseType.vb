@@ -1,3 +1,4 @@
+Namespace CALSANEX.XIA.Support
 ''' <summary>
 ''' Trial is 0, and it is also the default LicenseType of a new License.
 ''' </summary>
@@ -5,3 +6,4 @@ Public Enum LicenseType
   Trial
   Full
 End Enum
+End Namespace

@@ -3,6 +3,7 @@ Imports System.IO
 Imports System.Xml
 Imports System.Xml.Serialization
 
+Namespace CALSANEX.XIA.Support.Components.Links
 ''' <summary>
 ''' Top level class used to encapulate all configuration data.
 ''' </summary>
@@ -196,3 +197,4 @@ Public Class LinksConfiguration
     End Property
 
 End Class
+End Namespace

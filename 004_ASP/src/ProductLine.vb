@@ -1,3 +1,4 @@
+Namespace CALSANEX.XIA.Support
 ''' <summary>
 ''' None is 0, and it is also the default ProductLine of a new License.
 ''' </summary>
@@ -7,3 +8,4 @@ Public Enum ProductLine
   XIALinks
   XIAConfiguration
 End Enum
+End Namespace

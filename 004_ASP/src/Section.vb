@@ -1,5 +1,6 @@
 Imports Microsoft.VisualBasic
 
+Namespace CALSANEX.XIA.Support.Components.Links
 ''' <summary>
 ''' Holds the configuration information for a section within the hierachy
 ''' </summary>
@@ -28,3 +29,4 @@ Public Class Section
         End If
     End Function
 End Class
+End Namespace

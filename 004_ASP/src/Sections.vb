@@ -1,6 +1,7 @@
 Imports Microsoft.VisualBasic
 Imports System.Collections.Generic
 
+Namespace CALSANEX.XIA.Support.Components.Links
 ''' <summary>
 ''' Used to hold all sections in the configuration
 ''' </summary>
@@ -96,3 +97,4 @@ Public Class Sections
     End Sub
 
 End Class
+End Namespace

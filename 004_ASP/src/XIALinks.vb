@@ -815,7 +815,7 @@ Public Class LinksService
 
             'Stream the file out of disk
             '---------------------------
-            Dim FilePath As String = Server.MapPath("~\app_data\images\coverimage.png")
+            Dim FilePath As String = Server.MapPath("~/app_data/images/coverimage.png")
             If File.Exists(FilePath) = False Then Return ""
             oImage = New System.Drawing.Bitmap(FilePath)
             MStream = New System.IO.MemoryStream
@@ -849,9 +849,9 @@ Public Class LinksService
 
             'Save the File
             '--------------
-            Directory.CreateDirectory(Server.MapPath("~\app_data\images"))
+            Directory.CreateDirectory(Server.MapPath("~/app_data/images"))
 
-            FilePath = Server.MapPath("~\app_data\images\coverimage.png")
+            FilePath = Server.MapPath("~/app_data/images/coverimage.png")
 
             Dim Data() As Byte
             Data = Convert.FromBase64String(Base64Image)

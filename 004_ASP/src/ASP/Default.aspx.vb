@@ -1,6 +1,6 @@
 Imports CALSANEX.XIA.Support.WebUtilities
 Namespace ASP
-Partial Class _Default
+Partial Public Class _Default
     Inherits CALSANEX.XIA.Support.WebUtilities.BasePage
 
     ''' <summary>
