@@ -1014,7 +1014,7 @@ Partial Class ApplicationProperties
         'apAddApplicationPath
         '
         Me.apAddApplicationPath.BackColor = System.Drawing.Color.Transparent
-        Me.apAddApplicationPath.Image = XIALinks.ActionPointImage.ActionPoint
+        Me.apAddApplicationPath.Image = ActionPointImage.ActionPoint
         Me.apAddApplicationPath.LabelText = "New Application Path"
         Me.apAddApplicationPath.Location = New System.Drawing.Point(15, 120)
         Me.apAddApplicationPath.Name = "apAddApplicationPath"

@@ -136,7 +136,7 @@ Partial Public Class frmMaster
     ' Keep track of the object that is being select as the mouse go down.
     ' This is necessary for the ContentMenu associated to the object.
 
-    Private Sub tvMenuTree_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub tvMenuTree_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles tvMenuTree.MouseDown
         If tvMenuTree.HitTest(e.X, e.Y).Node IsNot Nothing Then
             tvMenuTree.SelectedNode = tvMenuTree.HitTest(e.X, e.Y).Node
         End If
@@ -240,9 +240,7 @@ Partial Public Class frmMaster
     Private Function ShowConfiguration() As System.Windows.Forms.DialogResult
         frmClientConfiguration.RenderSettings()
         Dim res As DialogResult = frmClientConfiguration.ShowDialog
-        ' Any result other than Cancel falls through and returns the default value,
-        ' DialogResult.None.
-        If res = DialogResult.Cancel Then Return DialogResult.Cancel
+        Return res
     End Function
 
 #End Region
@@ -504,7 +502,7 @@ Partial Public Class frmMaster
         Try
             Me.Cursor = Cursors.WaitCursor
             If lvApplications.SelectedItems.Count = 0 Then Exit Sub
-            iApplicationID = CInt(tvMenuTree.SelectedNode.Tag)
+            iApplicationID = CInt(lvApplications.SelectedItems(0).Tag)
             frmCopyPermissions.cboApplication.Items.Clear()
             For Each oApp As XIALinksService.ClientApplication In Me.MyApplications.Applications
                 ' Deleted applications are left out of the list of possible sources.

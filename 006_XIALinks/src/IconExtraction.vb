@@ -39,6 +39,9 @@ Public Class IconExtraction
             Throw New FileNotFoundException("Could not extract the icon as the file was not found " & Filename, Filename)
         End If
 
+        ' An icon file is its own icon: it is read directly, without the shell.
+        If Path.GetExtension(Filename).Equals(".ico", StringComparison.OrdinalIgnoreCase) Then Return New Icon(Filename)
+
         Dim fi As SHFILEINFO = New SHFILEINFO()
         ' The return value is ignored; the icon comes only from the hIcon field the call fills in.
         SHGetFileInfo(Filename, 0, fi, Marshal.SizeOf(fi), CInt(SHGFI_ICON Or IconSize))

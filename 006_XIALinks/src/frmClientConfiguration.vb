@@ -99,7 +99,7 @@ Public Class frmClientConfiguration
 
     Private Sub ValidateForm()
 
-        CALSANEX.XIA.Support.FormSupport.CheckControl(Me.txtXIAURL, "XIA Server URL")
+        FormSupport.CheckControl(Me.txtXIAURL, "XIA Server URL")
 
         ' The scheme check ignores case.
         If Me.txtXIAURL.Text.ToLower.StartsWith("http://") = False And Me.txtXIAURL.Text.ToLower.StartsWith("https://") = False Then

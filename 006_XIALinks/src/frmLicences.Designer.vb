@@ -44,9 +44,9 @@ Partial Class frmLicences
         Me.XIAHelp = New System.Windows.Forms.HelpProvider
         Me.Label1 = New System.Windows.Forms.Label
         Me.txtCustomerName = New System.Windows.Forms.TextBox
-        Me.apRefresh = New CALSANEX.XIA.Common.Windows.UI.ActionPoint
-        Me.apUploadLicence = New CALSANEX.XIA.Common.Windows.UI.ActionPoint
-        Me.apGetTrial = New CALSANEX.XIA.Common.Windows.UI.ActionPoint
+        Me.apRefresh = New ActionPoint
+        Me.apUploadLicence = New ActionPoint
+        Me.apGetTrial = New ActionPoint
         Me.ctxmLicence.SuspendLayout()
         CType(Me.pbStatus, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.StatusStrip1.SuspendLayout()
@@ -268,12 +268,12 @@ Partial Class frmLicences
     Friend WithEvents colExpiryDate As System.Windows.Forms.ColumnHeader
     Friend WithEvents colProductName As System.Windows.Forms.ColumnHeader
     Friend WithEvents btnOK As System.Windows.Forms.Button
-    Friend WithEvents apUploadLicence As CALSANEX.XIA.Common.Windows.UI.ActionPoint
+    Friend WithEvents apUploadLicence As ActionPoint
     Friend WithEvents XIAHelp As System.Windows.Forms.HelpProvider
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents txtCustomerName As System.Windows.Forms.TextBox
     Friend WithEvents colMaxVersion As System.Windows.Forms.ColumnHeader
     Friend WithEvents colStatus As System.Windows.Forms.ColumnHeader
-    Friend WithEvents apRefresh As CALSANEX.XIA.Common.Windows.UI.ActionPoint
-    Friend WithEvents apGetTrial As CALSANEX.XIA.Common.Windows.UI.ActionPoint
+    Friend WithEvents apRefresh As ActionPoint
+    Friend WithEvents apGetTrial As ActionPoint
 End Class

@@ -314,7 +314,7 @@ Partial Public Class frmMaster
             Try
                 XIAShared.Log("Loading Default Icons")
                 imglApplications.Images.Add(IconExtraction.GetLargeIcon(Application.StartupPath & "\Images\app.ico"))
-                imglApplications.Images.Add(Image.FromFile(Application.StartupPath & "\Images\Globe32x32.png"))
+                imglApplications.Images.Add(Image.FromFile(IO.Path.Combine(Application.StartupPath, "Images", "Globe32x32.png")))
                 imglApplications.Images.Add(IconExtraction.GetLargeIcon(Application.StartupPath & "\Images\folderopen.ico"))
                 imglApplications.Images.Add(IconExtraction.GetLargeIcon(Application.StartupPath & "\Images\info.ico")) ' the no info icon
             Catch ex As Exception

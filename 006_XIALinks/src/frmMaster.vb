@@ -18,7 +18,7 @@ Partial Public Class frmMaster
     Friend WithEvents tvMenuTree As System.Windows.Forms.TreeView
     Friend WithEvents ctxmHomePageApplication As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents ctxmHomePageApplication_UnPin As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents apChangeHomePage As CALSANEX.XIA.Common.Windows.UI.ActionPoint
+    Friend WithEvents apChangeHomePage As ActionPoint
     Friend WithEvents ctxmApplication_CopyPermissions As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ctxmApplication_Repair As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents colApplicationName As System.Windows.Forms.ColumnHeader
