@@ -6,10 +6,14 @@ cd "$(dirname "$0")"
 export MONO_IOMAP=all
 dotnet build XIALinks.slnx -nologo -v q || exit 1
 # The server the tests call: its own site folder, started fresh.
-rm -rf .test-site
+# A second one runs as a plain account, whose callers are no XIA admins.
+rm -rf .test-site .test-site-user .test-registry
 XIA_SITE=$PWD/.test-site ./start-server.sh 8091 || exit 1
-trap 'XIA_SITE=$PWD/.test-site ./start-server.sh stop' EXIT
-export XIA_SERVER_URL=http://127.0.0.1:8091/linksservice.asmx
+XIA_SITE=$PWD/.test-site-user XIA_USER=nobody ./start-server.sh 8092 || exit 1
+trap 'XIA_SITE=$PWD/.test-site ./start-server.sh stop; XIA_SITE=$PWD/.test-site-user ./start-server.sh stop' EXIT
+export XIA_SERVER_URL=http://127.0.0.1:8091/linksservice.asmx XIA_USER_SERVER=http://127.0.0.1:8092/
+# The client's registry (Mono keeps HKLM in files) for this run only.
+export MONO_REGISTRY_PATH=$PWD/.test-registry
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 OUT=$(mktemp)
 xvfb-run -a mono "$RUNNER" tests/*/bin/Debug/XIA.Tests.*.dll -noappdomain -parallel none 2>&1 | tee "$OUT"

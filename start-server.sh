@@ -2,14 +2,15 @@
 # Builds the server's site folder (site/) and serves it on 127.0.0.1:PORT with nginx and
 # fastcgi-mono-server4 (the stand-in for IIS). Usage: ./start-server.sh [PORT] | ./start-server.sh stop
 # The server runs as the calling account: root is an XIA admin, a plain user is not.
-# XIA_SITE=DIR serves another site folder (the tests use their own).
+# XIA_SITE=DIR serves another site folder (the tests use their own); XIA_USER=NAME (as root)
+# runs the server as that account, e.g. XIA_USER=nobody for a server whose callers are not admins.
 set -e
 cd "$(dirname "$0")"
 ROOT=$PWD; SITE=${XIA_SITE:-$ROOT/site}; RUN=$SITE.run
 stop() {
   [ -f "$RUN/nginx.pid" ] && kill "$(cat "$RUN/nginx.pid")" 2>/dev/null || true
-  [ -f "$RUN/fastcgi.pid" ] && kill "$(cat "$RUN/fastcgi.pid")" 2>/dev/null || true
-  rm -f "$RUN/nginx.pid" "$RUN/fastcgi.pid"
+  pkill -f "socket=unix:$RUN/fastcgi.sock" 2>/dev/null || true
+  rm -f "$RUN/nginx.pid"
 }
 if [ "${1:-}" = stop ]; then stop; exit 0; fi
 PORT=${1:-8080}
@@ -19,8 +20,10 @@ dotnet build stubs/WindowsSignIn/WindowsSignIn.vbproj -nologo -v q >/dev/null
 mkdir -p "$SITE/bin" "$SITE/app_data/licences" "$SITE/app_data/images" "$RUN"
 cp -r 004_ASP/src/{Default.aspx,linksservice.asmx,web.config,css,images} "$SITE/"
 cp 004_ASP/src/bin/Debug/*.dll stubs/WindowsSignIn/bin/Debug/WindowsSignIn.dll "$SITE/bin/"
+XUSER=${XIA_USER:-$(id -un)}
+chown -R "$XUSER" "$SITE" "$RUN"
 cat > "$RUN/nginx.conf" <<CONF
-user $(id -un) $(id -gn);
+user $XUSER $(id -gn "$XUSER");
 pid $RUN/nginx.pid;
 error_log $RUN/nginx-error.log;
 events {}
@@ -44,9 +47,9 @@ http {
 }
 CONF
 rm -f "$RUN/fastcgi.sock"
-MONO_IOMAP=all nohup fastcgi-mono-server4 /applications=/:"$SITE" /socket=unix:"$RUN/fastcgi.sock" \
+AS=""; [ "$XUSER" != "$(id -un)" ] && AS="runuser -u $XUSER --"
+$AS env MONO_IOMAP=all HOME="$RUN" nohup fastcgi-mono-server4 /applications=/:"$SITE" /socket=unix:"$RUN/fastcgi.sock" \
   > "$RUN/fastcgi.log" 2>&1 &
-echo $! > "$RUN/fastcgi.pid"
 for i in $(seq 50); do [ -S "$RUN/fastcgi.sock" ] && break; sleep 0.2; done
 nginx -c "$RUN/nginx.conf" 2>/dev/null
 echo "XIA Links server: http://127.0.0.1:$PORT/ (stop: ./start-server.sh stop)"

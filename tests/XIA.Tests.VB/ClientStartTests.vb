@@ -1,0 +1,178 @@
+Imports System.Reflection
+Imports Microsoft.Win32
+Imports XIALinks
+Imports Service = XIALinks.XIALinksService
+
+''' <summary>
+''' The client's start: the server address from the registry, the configuration dialog, the
+''' licence check; and, behind that check, frmMaster's render code on data the test makes.
+''' </summary>
+Public Class ClientStartTests
+
+    Friend Shared ReadOnly ServerRoot As String = Environment.GetEnvironmentVariable("XIA_SERVER_URL").Replace("linksservice.asmx", "")
+
+    Friend Shared Function Invoke(ByVal Target As Object, ByVal Name As String, ByVal ParamArray Args() As Object) As Object
+        Return Target.GetType.GetMethod(Name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Target, Args)
+    End Function
+
+    ' A field, or a control (a WithEvents property).
+    Friend Shared Function Field(ByVal Target As Object, ByVal Name As String) As Object
+        Dim Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim Control As PropertyInfo = Target.GetType.GetProperty(Name, Flags)
+        If Control IsNot Nothing Then Return Control.GetValue(Target)
+        Return Target.GetType.GetField(Name, Flags).GetValue(Target)
+    End Function
+
+    Friend Shared Sub SetField(ByVal Target As Object, ByVal Name As String, ByVal Value As Object)
+        Target.GetType.GetField(Name, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(Target, Value)
+    End Sub
+
+    ' A main window whose start timer (InitialRender) is held, so the test drives it.
+    Friend Shared Function NewMaster() As frmMaster
+        Dim Master As New frmMaster
+        CType(Field(Master, "tmrInitialStart"), Timer).Enabled = False
+        Return Master
+    End Function
+
+    Friend Shared Sub SetServerAddress(ByVal Address As String)
+        Registry.LocalMachine.CreateSubKey("SOFTWARE\CALSANEX Solutions\XIALinks").SetValue("XIALinksServerAddress", Address)
+    End Sub
+
+    ''' <summary>Runs Action on the UI thread's message loop once Title's form is open.</summary>
+    Friend Shared Sub WhenOpen(ByVal Title As String, ByVal Action As Action(Of Form))
+        Dim Poll As New Timer With {.Interval = 100}
+        AddHandler Poll.Tick, Sub()
+                                  Dim Open As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(F) F.Text = Title AndAlso F.Visible)
+                                  If Open Is Nothing Then Return
+                                  Poll.Stop()
+                                  Action(Open)
+                              End Sub
+        Poll.Start()
+    End Sub
+
+    ''' <summary>Starts the client as a user does: mono XIALinks.exe with its own registry.</summary>
+    Private Shared Function StartClient(ByVal Address As String) As Process
+        Dim Registry As String = IO.Path.Combine(IO.Path.GetTempPath, "xia-registry-" & Guid.NewGuid.ToString("N"))
+        Dim Keys As String = IO.Path.Combine(Registry, "LocalMachine", "software", "calsanex solutions", "xialinks")
+        IO.Directory.CreateDirectory(Keys)
+        If Address IsNot Nothing Then IO.File.WriteAllText(IO.Path.Combine(Keys, "values.xml"), "<values><value name=""XIALinksServerAddress"" type=""string"">" & Address & "</value></values>")
+        Dim Start As New ProcessStartInfo("mono", """" & GetType(frmMaster).Assembly.Location & """") With {.UseShellExecute = False}
+        Start.EnvironmentVariables("MONO_REGISTRY_PATH") = Registry
+        Start.EnvironmentVariables("MONO_IOMAP") = "all"
+        Return Process.Start(Start)
+    End Function
+
+    ''' <summary>Waits for a top-level window of that title (xdotool, on the test's display).</summary>
+    Private Shared Function WindowAppears(ByVal Title As String) As String
+        For i As Integer = 1 To 100
+            Dim Search As Process = Process.Start(New ProcessStartInfo("xdotool", "search --name """ & Title & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim Found As String = Search.StandardOutput.ReadToEnd.Trim
+            Search.WaitForExit()
+            If Found <> "" Then Return Found.Split(CChar(vbLf))(0)
+            Threading.Thread.Sleep(200)
+        Next
+        Return Nothing
+    End Function
+
+    <Fact>
+    Public Sub StartReachesTheServer()
+        SetServerAddress(ServerRoot)
+        XIAShared.ConfigureAddress()
+        Assert.Equal(ServerRoot & "linksservice.asmx", XIAShared.oXIALinksService.Url)
+        Assert.Equal(Environment.UserName, XIAShared.oXIALinksService.WhoAmI())
+        SetServerAddress("ftp://elsewhere")
+        Assert.Throws(Of ApplicationException)(Sub() XIAShared.ConfigureAddress())
+        SetServerAddress(ServerRoot)
+    End Sub
+
+    <Fact>
+    Public Sub WithoutAnAddressTheConfigurationDialogIsOffered()
+        Using Client As Process = StartClient(Nothing)
+            Try
+                Assert.NotNull(WindowAppears("Client Configuration"))
+            Finally
+                Client.Kill()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ConfigurationDialogSavesTheAddressAndReturnsItsResult()
+        SetServerAddress("")
+        Using Master As frmMaster = NewMaster()
+            WhenOpen("Client Configuration", Sub(Dialog)
+                                                 CType(Field(Dialog, "txtXIAURL"), TextBox).Text = ServerRoot
+                                                 CType(Field(Dialog, "btnOK"), Button).PerformClick()
+                                             End Sub)
+            Assert.Equal(DialogResult.OK, Invoke(Master, "ShowConfiguration"))
+        End Using
+        Assert.Equal(ServerRoot, Registry.LocalMachine.OpenSubKey("SOFTWARE\CALSANEX Solutions\XIALinks").GetValue("XIALinksServerAddress"))
+    End Sub
+
+    <Fact>
+    Public Sub UnlicensedServerStopsANonAdmin()
+        Using Client As Process = StartClient(Environment.GetEnvironmentVariable("XIA_USER_SERVER"))
+            Try
+                Dim Message As String = WindowAppears("Licence Server")
+                Assert.NotNull(Message)
+                ' The non-admin's notice has only OK, and the client ends once it is closed.
+                Process.Start("xdotool", "windowfocus " & Message & " sleep 0.5 key Return").WaitForExit()
+                Assert.True(Client.WaitForExit(20000))
+            Finally
+                If Not Client.HasExited Then Client.Kill()
+            End Try
+        End Using
+    End Sub
+
+    Friend Shared Function NewApplication(ByVal Name As String, ByVal SectionID As Integer, ByVal ParamArray Paths() As String) As Service.ClientApplication
+        Return New Service.ClientApplication With {.ApplicationName = Name, .ApplicationID = Name.GetHashCode And &HFFFF, .SectionID = SectionID,
+            .PossibleApplicationPaths = Paths, .CheckApplicationExists = True, .ExtractIcon = True, .ApplicationEnabled = True,
+            .Type = Service.ApplicationType.StandardFileOrApplication, .ApplicationDescription = Name & " description",
+            .ApplicationNetworks = New Service.ApplicationNetworks With {.AllowAllNetworks = True},
+            .Requirements = New Service.ClientRequirements With {.Architecture = Service.ArchitectureType.Any}}
+    End Function
+
+    <Fact>
+    Public Sub RenderShowsTheTreeAndTheLocatedApplications()
+        SetServerAddress(ServerRoot)
+        XIAShared.ConfigureAddress()
+        Dim Apps As New Service.MyApplications With {
+            .Sections = {New Service.Section With {.SectionID = 1, .SectionName = "Tools", .SectionDescription = "", .SectionImageFile = "Tools.jpg"},
+                         New Service.Section With {.SectionID = 2, .SectionName = "Empty", .SectionDescription = ""}},
+            .Applications = {NewApplication("True", 1, "/no/such/true", "/bin/true"), NewApplication("Missing", 1, "/no/such/file"), NewApplication("Nowhere", 2, "/no/such")}}
+        Using Master As frmMaster = NewMaster()
+            SetField(Master, "MyApplications", Apps)
+            SetField(Master, "HomePageSettings", New Service.HomePageSettings With {.WelcomeTitle = "Hello", .WelcomeNotes = "One" & vbLf & "Two", .TitleBarText = "Links", .Width = 700, .Height = 500, .SplitterWidth = 200})
+            Invoke(Master, "RenderHomePage")
+            Assert.Equal("Hello", CType(Field(Master, "lblWelcomeTitle"), Label).Text)
+            Assert.Equal("One" & Environment.NewLine & "Two", CType(Field(Master, "txtWelcomeNotes"), TextBox).Text)
+
+            Dim Icons As ImageList = CType(Field(Master, "imglApplications"), ImageList)
+            For i As Integer = 1 To 4 ' the default icons InitialRender loads first
+                Icons.Images.Add(New Drawing.Bitmap(32, 32))
+            Next
+            For Each App As Service.ClientApplication In Apps.Applications
+                Invoke(Master, "LocateApplication", App)
+            Next
+            Assert.True(Apps.Applications(0).ApplicationLocated)
+            Assert.Equal("/bin/true", Apps.Applications(0).ApplicationLocationPath)
+            Assert.False(Apps.Applications(1).ApplicationLocated)
+
+            Dim Tree As TreeView = CType(Field(Master, "tvMenuTree"), TreeView)
+            Dim Root As TreeNode = Tree.Nodes.Add("My Applications")
+            Root.Tag = "NODROOT"
+            Invoke(Master, "AddSections", 0, Root)
+            Assert.Equal(New String() {"Tools"}, Root.Nodes.Cast(Of TreeNode).Select(Function(N) N.Text).ToArray)
+
+            Tree.SelectedNode = Root.Nodes(0)
+            Invoke(Master, "DisplaySection")
+            Dim List As ListView = CType(Field(Master, "lvApplications"), ListView)
+            Assert.Equal(New String() {"True"}, List.Items.Cast(Of ListViewItem).Select(Function(I) I.Text).ToArray)
+
+            CType(Field(Master, "mnuView_ShowApplicationsNotFound"), ToolStripMenuItem).Checked = True
+            Invoke(Master, "DisplaySection")
+            Assert.Equal(New String() {"Missing", "True"}, List.Items.Cast(Of ListViewItem).Select(Function(I) I.Text).OrderBy(Function(T) T).ToArray)
+        End Using
+    End Sub
+
+End Class
