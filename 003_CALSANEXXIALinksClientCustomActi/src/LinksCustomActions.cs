@@ -11,6 +11,8 @@ using CALSANEX.XIA.Links.Client.CustomActions.Resources;
 
 namespace CALSANEX.XIA.Links.Client.CustomActions
 {
+    using CustomActions = Resources.CustomActions;
+
     [RunInstaller(true)]
     public class LinksCustomActions : Installer
     {

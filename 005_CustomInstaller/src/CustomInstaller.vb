@@ -255,6 +255,6 @@ Imports System.Windows.Forms
     End Sub
 
     Private Sub LogEvent(ByVal Message As String)
-
+        Context.LogMessage(Message)
     End Sub
 End Class
