@@ -12,11 +12,14 @@ XIA_SITE=$PWD/.test-site ./start-server.sh 8091 || exit 1
 XIA_SITE=$PWD/.test-site-user XIA_USER=nobody ./start-server.sh 8092 || exit 1
 trap 'XIA_SITE=$PWD/.test-site ./start-server.sh stop; XIA_SITE=$PWD/.test-site-user ./start-server.sh stop' EXIT
 export XIA_SERVER_URL=http://127.0.0.1:8091/linksservice.asmx XIA_USER_SERVER=http://127.0.0.1:8092/
+# The directory stand-in the account selector searches (slapd on 127.0.0.1:389).
+stubs/ActiveDirectory/start-directory.sh "$PWD/.test-directory" || exit 1
+trap 'XIA_SITE=$PWD/.test-site ./start-server.sh stop; XIA_SITE=$PWD/.test-site-user ./start-server.sh stop; stubs/ActiveDirectory/start-directory.sh stop "$PWD/.test-directory"' EXIT
 # The client's registry (Mono keeps HKLM in files) for this run only.
 export MONO_REGISTRY_PATH=$PWD/.test-registry
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 OUT=$(mktemp)
-xvfb-run -a mono "$RUNNER" tests/*/bin/Debug/XIA.Tests.*.dll -noappdomain -parallel none 2>&1 | tee "$OUT"
+timeout 1200 xvfb-run -a mono "$RUNNER" tests/*/bin/Debug/XIA.Tests.*.dll -noappdomain -parallel none 2>&1 | tee "$OUT"
 total=0; failed=0
 while read -r t f e; do total=$((total + t)); failed=$((failed + f + e)); done < <(sed -n 's/.*Total: *\([0-9]*\), Errors: *\([0-9]*\), Failed: *\([0-9]*\),.*/\1 \3 \2/p' "$OUT" | grep -v '^$')
 rm -f "$OUT"

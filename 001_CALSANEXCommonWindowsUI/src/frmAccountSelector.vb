@@ -151,7 +151,7 @@ Friend Class frmAccountSelector
 
     Public Sub EnumerateActiveDirectory(ByVal SearcherFilter As String, ByVal AccountType As String, ByVal ImageIndex As Integer)
         '//create ADSI searcher object and set the filter and scope and path to use
-        Dim objSearcher As New System.DirectoryServices.DirectorySearcher("LDAP://" & Me.txtAccountSource.Text)
+        Dim objSearcher As New System.DirectoryServices.DirectorySearcher(New System.DirectoryServices.DirectoryEntry("LDAP://" & Me.txtAccountSource.Text))
         ' A nonzero PageSize makes the search paged, so result sets larger than one page are still
         ' returned.
         objSearcher.PageSize = 500
@@ -212,7 +212,7 @@ Friend Class frmAccountSelector
             ' Domain accounts are prefixed with "SOURCE\". Local and computer accounts get no
             ' prefix.
             If Not Me.txtAccountSource.Text.Contains(" (Local Computer)") Then strDirectory = Me.txtAccountSource.Text & "\"
-            If Me.lstvAccounts.SelectedItems(0).SubItems(1).Text = "Computer" Then strDirectory = ""
+            If Me.lstvAccounts.SelectedItems(0).SubItems(Me.lstvAccounts.SelectedItems(0).SubItems.Count - 1).Text = "Computer" Then strDirectory = ""
             If Not Me.SingleAccount Then
                 Me.txtSelectedAccounts.Text = Me.txtSelectedAccounts.Text & strDirectory & Me.lstvAccounts.SelectedItems(0).Tag.ToString & "; "
             Else

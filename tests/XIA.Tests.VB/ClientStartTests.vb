@@ -116,8 +116,12 @@ Public Class ClientStartTests
                 Dim Message As String = WindowAppears("Licence Server")
                 Assert.NotNull(Message)
                 ' The non-admin's notice has only OK, and the client ends once it is closed.
-                Process.Start("xdotool", "windowfocus " & Message & " sleep 0.5 key Return").WaitForExit()
-                Assert.True(Client.WaitForExit(20000))
+                For Attempt As Integer = 1 To 10
+                    Threading.Thread.Sleep(1000)
+                    Process.Start("xdotool", "windowfocus " & Message & " key Return").WaitForExit()
+                    If Client.WaitForExit(2000) Then Exit For
+                Next
+                Assert.True(Client.HasExited)
             Finally
                 If Not Client.HasExited Then Client.Kill()
             End Try
