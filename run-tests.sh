@@ -19,7 +19,7 @@ trap 'XIA_SITE=$PWD/.test-site ./start-server.sh stop; XIA_SITE=$PWD/.test-site-
 export MONO_REGISTRY_PATH=$PWD/.test-registry
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 OUT=$(mktemp)
-timeout 1200 xvfb-run -a mono "$RUNNER" tests/*/bin/Debug/XIA.Tests.*.dll -noappdomain -parallel none 2>&1 | tee "$OUT"
+timeout 1200 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" tests/*/bin/Debug/XIA.Tests.*.dll -noappdomain -parallel none 2>&1 | tee "$OUT"
 total=0; failed=0
 while read -r t f e; do total=$((total + t)); failed=$((failed + f + e)); done < <(sed -n 's/.*Total: *\([0-9]*\), Errors: *\([0-9]*\), Failed: *\([0-9]*\),.*/\1 \3 \2/p' "$OUT" | grep -v '^$')
 rm -f "$OUT"

@@ -421,7 +421,7 @@ Public Class ApplicationProperties
                 'check the entry does not already exist in the list
                 Dim li As ListViewItem
                 For Each li In Me.lvApplicationLocations.Items
-                    If li.Text.ToLower.Trim = frmEditPath.ApplicationPath.ToLower.Trim Then
+                    If li IsNot Me.lvApplicationLocations.SelectedItems(0) AndAlso li.Text.ToLower.Trim = frmEditPath.ApplicationPath.ToLower.Trim Then
                         Throw New ApplicationException("The specified Application Path is already in the list")
                     End If
                 Next

@@ -47,12 +47,13 @@ Public Class AccountBrowserTests
     ''' <summary>Picks these accounts in the selector that ShowBrowser opens, then presses OK.</summary>
     Friend Shared Sub PickInTheBrowser(ByVal Filter As String, ByVal ParamArray Accounts() As String)
         Dim Poll As New Timer With {.Interval = 200}
+        Dim Dismiss As Task(Of Boolean) = Nothing
         AddHandler Poll.Tick, Sub()
                                   Dim Selector As frmAccountSelector = Application.OpenForms.OfType(Of frmAccountSelector).FirstOrDefault
                                   If Selector Is Nothing OrElse Selector.txtObjectTypes.Text = "" Then Return
                                   If Selector.Cursor Is Cursors.WaitCursor Then
                                       ' The local computer's list needs WinNT://, which Mono lacks: its error box is closed.
-                                      Process.Start("xdotool", "search --name ""XIA was unable"" windowfocus key Return")
+                                      If Dismiss Is Nothing Then Dismiss = ClientStartTests.Answer("XIA was unable")
                                       Return
                                   End If
                                   Poll.Stop()

@@ -62,16 +62,45 @@ Public Class ClientStartTests
         Return Process.Start(Start)
     End Function
 
-    ''' <summary>Waits for a top-level window of that title (xdotool, on the test's display).</summary>
-    Private Shared Function WindowAppears(ByVal Title As String) As String
+    Friend Shared Sub Xdo(ByVal Arguments As String)
+        Process.Start(New ProcessStartInfo("xdotool", Arguments) With {.UseShellExecute = False}).WaitForExit()
+    End Sub
+
+    ''' <summary>The first window of that title on the test's display, or Nothing (xdotool).</summary>
+    Friend Shared Function FindWindow(ByVal Title As String) As String
+        Dim Search As Process = Process.Start(New ProcessStartInfo("xdotool", "search --onlyvisible --maxdepth 1 --name """ & Title & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Found As String = Search.StandardOutput.ReadToEnd.Trim
+        Search.WaitForExit()
+        Return If(Found = "", Nothing, Found.Split(CChar(vbLf))(0))
+    End Function
+
+    Friend Shared Function WindowAppears(ByVal Title As String) As String
         For i As Integer = 1 To 100
-            Dim Search As Process = Process.Start(New ProcessStartInfo("xdotool", "search --name """ & Title & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Dim Found As String = Search.StandardOutput.ReadToEnd.Trim
-            Search.WaitForExit()
-            If Found <> "" Then Return Found.Split(CChar(vbLf))(0)
+            Dim Found As String = FindWindow(Title)
+            If Found IsNot Nothing Then Return Found
             Threading.Thread.Sleep(200)
         Next
         Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' From another thread: once the window of that title (a message or file box) shows, types
+    ''' Text (if any) and presses Return until it goes; Escape as a last resort.
+    ''' </summary>
+    Friend Shared Function Answer(ByVal Title As String, Optional ByVal Text As String = Nothing) As Task(Of Boolean)
+        Return Task.Run(Function()
+                            If WindowAppears(Title) Is Nothing Then Return False
+                            For Attempt As Integer = 1 To 6
+                                Threading.Thread.Sleep(700)
+                                Dim Window As String = FindWindow(Title)
+                                If Window Is Nothing Then Return True
+                                Xdo("windowfocus " & Window)
+                                If Text IsNot Nothing Then Xdo("type --delay 20 """ & Text & """")
+                                Xdo("key " & If(Attempt = 6, "Escape", "Return"))
+                            Next
+                            Threading.Thread.Sleep(700)
+                            Return False
+                        End Function)
     End Function
 
     <Fact>
@@ -99,14 +128,23 @@ Public Class ClientStartTests
     <Fact>
     Public Sub ConfigurationDialogSavesTheAddressAndReturnsItsResult()
         SetServerAddress("")
+        Dim Connected As Task(Of Boolean) = Nothing
         Using Master As frmMaster = NewMaster()
             WhenOpen("Client Configuration", Sub(Dialog)
                                                  CType(Field(Dialog, "txtXIAURL"), TextBox).Text = ServerRoot
+                                                 CType(Field(Dialog, "chkUseLargeFonts"), CheckBox).Checked = True
+                                                 Connected = Answer("Connected") ' the Test button's WhoAmI answer
+                                                 CType(Field(Dialog, "btnTestURL"), Button).PerformClick()
+                                                 CType(Field(Dialog, "btnToggleLogging"), Button).PerformClick()
                                                  CType(Field(Dialog, "btnOK"), Button).PerformClick()
                                              End Sub)
             Assert.Equal(DialogResult.OK, Invoke(Master, "ShowConfiguration"))
         End Using
-        Assert.Equal(ServerRoot, Registry.LocalMachine.OpenSubKey("SOFTWARE\CALSANEX Solutions\XIALinks").GetValue("XIALinksServerAddress"))
+        Dim Key As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\CALSANEX Solutions\XIALinks")
+        Assert.Equal(ServerRoot, Key.GetValue("XIALinksServerAddress"))
+        Assert.Equal("1", Key.GetValue("EnableLargeText"))
+        Assert.Equal(If(XIAShared.Logging = 1, "1", "0"), Key.GetValue("Logging"))
+        Assert.True(Connected.Result)
     End Sub
 
     <Fact>
@@ -118,7 +156,8 @@ Public Class ClientStartTests
                 ' The non-admin's notice has only OK, and the client ends once it is closed.
                 For Attempt As Integer = 1 To 10
                     Threading.Thread.Sleep(1000)
-                    Process.Start("xdotool", "windowfocus " & Message & " key Return").WaitForExit()
+                    Xdo("windowfocus " & Message)
+                    Xdo("key Return")
                     If Client.WaitForExit(2000) Then Exit For
                 Next
                 Assert.True(Client.HasExited)
