@@ -10,7 +10,8 @@ dotnet build 006_XIALinks/src/XIALinks.vbproj -nologo -v q >/dev/null
 if [ -n "${1:-}" ]; then
   csharp -e "Microsoft.Win32.Registry.LocalMachine.CreateSubKey(@\"SOFTWARE\\CALSANEX Solutions\\XIALinks\").SetValue(\"XIALinksServerAddress\", \"$1\");"
 fi
-export MONO_IOMAP=all
+# The offline cache lives in $TEMP\XIALinks (Windows sets TEMP; here it is the temp folder).
+export MONO_IOMAP=all TEMP=${TEMP:-${TMPDIR:-/tmp}}
 if [ -n "${DISPLAY:-}" ]; then
   exec mono 006_XIALinks/src/bin/Debug/XIALinks.exe
 else

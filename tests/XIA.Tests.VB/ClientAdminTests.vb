@@ -22,8 +22,12 @@ Public Class ClientAdminTests
 
     ''' <summary>The main window as an admin's start leaves it: settings, sections and tree.</summary>
     Friend Shared Function AdminMaster(ByVal ParamArray Applications() As Service.ClientApplication) As frmMaster
+        Return SignedInMaster(True, Applications)
+    End Function
+
+    Friend Shared Function SignedInMaster(ByVal Admin As Boolean, ByVal ParamArray Applications() As Service.ClientApplication) As frmMaster
         Dim Master As frmMaster = Start.NewMaster()
-        Start.SetField(Master, "IsXIAAdmin", True)
+        Start.SetField(Master, "IsXIAAdmin", Admin)
         Start.SetField(Master, "HomePageSettings", Server.GET_HomePageSettings)
         Start.SetField(Master, "MyApplications", New Service.MyApplications With {.Sections = Server.GET_Sections, .Applications = Applications})
         Master.Show()
@@ -61,12 +65,12 @@ Public Class ClientAdminTests
         Next
     End Function
 
-    Private Shared Function Control(Of T)(ByVal Form As Form, ByVal Name As String) As T
+    Friend Shared Function Control(Of T)(ByVal Form As Form, ByVal Name As String) As T
         Return CType(Start.Field(Form, Name), T)
     End Function
 
     ''' <summary>Shows the applications of All Applications and selects the one with that ID.</summary>
-    Private Shared Function SelectApplication(ByVal Master As frmMaster, ByVal ApplicationID As Integer) As ListView
+    Friend Shared Function SelectApplication(ByVal Master As frmMaster, ByVal ApplicationID As Integer) As ListView
         Tree(Master).SelectedNode = Node(Master, "All Applications")
         Start.Invoke(Master, "DisplaySection")
         Dim List As ListView = Control(Of ListView)(Master, "lvApplications")

@@ -12,7 +12,8 @@ Public Class ClientStartTests
     Friend Shared ReadOnly ServerRoot As String = Environment.GetEnvironmentVariable("XIA_SERVER_URL").Replace("linksservice.asmx", "")
 
     Friend Shared Function Invoke(ByVal Target As Object, ByVal Name As String, ByVal ParamArray Args() As Object) As Object
-        Return Target.GetType.GetMethod(Name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(Target, Args)
+        Dim Method As MethodInfo = Target.GetType.GetMethods(BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).First(Function(M) M.Name = Name AndAlso M.GetParameters.Length = Args.Length)
+        Return Method.Invoke(Target, Args)
     End Function
 
     ' A field, or a control (a WithEvents property).
