@@ -149,6 +149,17 @@ Public Class ClientAdminTests
                                                          Control(Of CALSANEX.XIA.Common.Windows.UI.IPAddressField)(Dialog, "SubnetMaskField").RenderAddress("255.0.0.0")
                                                          Control(Of RadioButton)(Dialog, "radNetworks_Specified").Checked = True
                                                          Start.Invoke(Dialog, "btnAddNetwork_Click", Nothing, EventArgs.Empty) ' its tab is not shown
+                                                         Start.WhenOpen("User Account", Sub(Target)
+                                                                                            Control(Of TextBox)(Target, "txtUserGroupAccount").Text = "Staff"
+                                                                                            Control(Of RadioButton)(Target, "radDeny").Checked = True
+                                                                                            Control(Of Button)(Target, "btnOK").PerformClick()
+                                                                                        End Sub)
+                                                         Start.Invoke(Dialog, "AddUserGroupTarget")
+                                                         Start.WhenOpen("Machine Target", Sub(Target)
+                                                                                              Control(Of TextBox)(Target, "txtMachineAccounts").Text = "PC1"
+                                                                                              Control(Of Button)(Target, "btnOK").PerformClick()
+                                                                                          End Sub)
+                                                         Start.Invoke(Dialog, "AddMachineTarget")
                                                          Control(Of Button)(Dialog, "btnOK").PerformClick()
                                                      End Sub)
             Start.Invoke(Master, "CreateApplication", Section)
@@ -157,7 +168,8 @@ Public Class ClientAdminTests
             Assert.Equal("/bin/true", Created.ClientApplication.PossibleApplicationPaths.Single)
             Assert.Equal(Server.GET_SectionIDByName(Section), Created.ClientApplication.SectionID)
             Assert.Equal("127.0.0.0", Created.ClientApplication.ApplicationNetworks.AllowedNetworks.Single.Address)
-            Assert.Equal("Everyone", Created.ApplicationTargets.Single.Path)
+            Assert.Equal({"Everyone/Allow/ActiveDirectoryUserGroup", "PC1/Allow/MachineName", "Staff/Deny/ActiveDirectoryUserGroup"},
+                         Created.ApplicationTargets.Select(Function(T) T.Path & "/" & T.Action.ToString & "/" & T.ApplicationTargetType.ToString).OrderBy(Function(T) T).ToArray)
 
             Start.WhenOpen("Create New Application", Sub(Dialog)
                                                          Control(Of TextBox)(Dialog, "txtApplicationName").Text = Wizard
