@@ -329,4 +329,30 @@ Public Class ClientAdminTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub APathSavedUnchangedIsNotADuplicate()
+        Dim App As Service.Application = Server.DO_InitiateApplication
+        App.ClientApplication.PossibleApplicationPaths = {"/bin/true", "/bin/sh"}
+        Using Properties As New ApplicationProperties
+            Properties.RenderSettings(App)
+            Properties.Show()
+            Control(Of TabControl)(Properties, "tabcMaster").SelectedTab = Control(Of TabPage)(Properties, "tabApplicationSettings")
+            Dim Paths As ListView = Control(Of ListView)(Properties, "lvApplicationLocations")
+            Paths.Items(0).Selected = True
+            Dim Refused As Task(Of Boolean) = Start.Answer("Cannot Edit Application Path", Seconds:=4)
+            Start.WhenOpen("Application Path", Sub(Dialog) Control(Of Button)(Dialog, "btnOK").PerformClick())
+            Start.Invoke(Properties, "ctxmApplicationPath_Properties_Click", Nothing, EventArgs.Empty)
+            Assert.False(Refused.Result)
+
+            Paths.Items(0).Selected = True
+            Refused = Start.Answer("Cannot Edit Application Path")
+            Start.WhenOpen("Application Path", Sub(Dialog)
+                                                   Control(Of TextBox)(Dialog, "txtApplicationPath").Text = "/BIN/SH"
+                                                   Control(Of Button)(Dialog, "btnOK").PerformClick()
+                                               End Sub)
+            Start.Invoke(Properties, "ctxmApplicationPath_Properties_Click", Nothing, EventArgs.Empty)
+            Assert.True(Refused.Result)
+        End Using
+    End Sub
+
 End Class

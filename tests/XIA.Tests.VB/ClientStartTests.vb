@@ -75,8 +75,8 @@ Public Class ClientStartTests
         Return If(Found = "", Nothing, Found.Split(CChar(vbLf))(0))
     End Function
 
-    Friend Shared Function WindowAppears(ByVal Title As String) As String
-        For i As Integer = 1 To 100
+    Friend Shared Function WindowAppears(ByVal Title As String, Optional ByVal Seconds As Integer = 20) As String
+        For i As Integer = 1 To Seconds * 5
             Dim Found As String = FindWindow(Title)
             If Found IsNot Nothing Then Return Found
             Threading.Thread.Sleep(200)
@@ -88,9 +88,9 @@ Public Class ClientStartTests
     ''' From another thread: once the window of that title (a message or file box) shows, types
     ''' Text (if any) and presses Return until it goes; Escape as a last resort.
     ''' </summary>
-    Friend Shared Function Answer(ByVal Title As String, Optional ByVal Text As String = Nothing) As Task(Of Boolean)
+    Friend Shared Function Answer(ByVal Title As String, Optional ByVal Text As String = Nothing, Optional ByVal Seconds As Integer = 20) As Task(Of Boolean)
         Return Task.Run(Function()
-                            If WindowAppears(Title) Is Nothing Then Return False
+                            If WindowAppears(Title, Seconds) Is Nothing Then Return False
                             For Attempt As Integer = 1 To 6
                                 Threading.Thread.Sleep(700)
                                 Dim Window As String = FindWindow(Title)
