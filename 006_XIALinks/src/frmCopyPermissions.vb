@@ -3,12 +3,8 @@
 ''' </summary>
 Public Class frmCopyPermissions
 
-    Private Sub cboApplication_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboApplication.SelectedIndexChanged
+    Private Sub EnableOK(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboApplication.SelectedIndexChanged, Me.Shown
         ' OK needs a source application.
-        btnOK.Enabled = (cboApplication.SelectedItem IsNot Nothing)
-    End Sub
-
-    Private Sub frmCopyPermissions_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         btnOK.Enabled = (cboApplication.SelectedItem IsNot Nothing)
     End Sub
 

@@ -12,8 +12,7 @@ Public Class ClientAdminTests
     Private Shared ReadOnly Server As Service.PelroDorXIALinksServer = XIAShared.oXIALinksService
 
     Public Sub New()
-        Start.SetServerAddress(Start.ServerRoot)
-        XIAShared.ConfigureAddress()
+        Start.Connect()
     End Sub
 
     Private Shared Function NewName(ByVal Prefix As String) As String

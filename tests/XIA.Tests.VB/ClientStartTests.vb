@@ -35,6 +35,12 @@ Public Class ClientStartTests
         Return Master
     End Function
 
+    ' The client pointed at the test server, as its start does from the registry.
+    Friend Shared Sub Connect()
+        SetServerAddress(ServerRoot)
+        XIAShared.ConfigureAddress()
+    End Sub
+
     Friend Shared Sub SetServerAddress(ByVal Address As String)
         Registry.LocalMachine.CreateSubKey("SOFTWARE\CALSANEX Solutions\XIALinks").SetValue("XIALinksServerAddress", Address)
     End Sub
@@ -106,8 +112,7 @@ Public Class ClientStartTests
 
     <Fact>
     Public Sub StartReachesTheServer()
-        SetServerAddress(ServerRoot)
-        XIAShared.ConfigureAddress()
+        Connect()
         Assert.Equal(ServerRoot & "linksservice.asmx", XIAShared.oXIALinksService.Url)
         Assert.Equal(Environment.UserName, XIAShared.oXIALinksService.WhoAmI())
         SetServerAddress("ftp://elsewhere")
@@ -178,8 +183,7 @@ Public Class ClientStartTests
 
     <Fact>
     Public Sub RenderShowsTheTreeAndTheLocatedApplications()
-        SetServerAddress(ServerRoot)
-        XIAShared.ConfigureAddress()
+        Connect()
         Dim Apps As New Service.MyApplications With {
             .Sections = {New Service.Section With {.SectionID = 1, .SectionName = "Tools", .SectionDescription = "", .SectionImageFile = "Tools.jpg"},
                          New Service.Section With {.SectionID = 2, .SectionName = "Empty", .SectionDescription = ""}},

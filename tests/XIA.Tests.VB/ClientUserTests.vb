@@ -14,8 +14,7 @@ Public Class ClientUserTests
     Private Shared ReadOnly Server As Service.PelroDorXIALinksServer = XIAShared.oXIALinksService
 
     Public Sub New()
-        Start.SetServerAddress(Start.ServerRoot)
-        XIAShared.ConfigureAddress()
+        Start.Connect()
     End Sub
 
     Private Shared Function NewFolder() As String
