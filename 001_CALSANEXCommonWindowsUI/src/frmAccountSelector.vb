@@ -36,8 +36,15 @@ Friend Class frmAccountSelector
     End Sub
 
     Private Sub frmAccountSelector_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Mono cannot list the domains in Locations (its System.DirectoryServices.ActiveDirectory is
+        ' not implemented), so there the directory's name is typed into the location box.
+        Me.txtAccountSource.ReadOnly = (Type.GetType("Mono.Runtime") Is Nothing)
 
+    End Sub
 
+    Private Sub txtAccountSource_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAccountSource.TextChanged
+        ' A typed directory location waits for Find Now, as one picked in Locations does.
+        Me.EnableFilter(Me.txtAccountSource.Text.Contains("."))
     End Sub
 
     Private Sub frmAccountSelector_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown

@@ -3,7 +3,7 @@ Imports CALSANEX.Common.Windows.UI
 
 ''' <summary>
 ''' 001's account selector against the directory stand-in (slapd on 127.0.0.1, domain xia.test),
-''' reached by typing 127.0.0.1 as the location.
+''' reached by typing 127.0.0.1 as the location (on Mono the location box takes typing).
 ''' </summary>
 Public Class AccountBrowserTests
 
@@ -44,10 +44,11 @@ Public Class AccountBrowserTests
         End Using
     End Sub
 
-    ''' <summary>Picks these accounts in the selector that ShowBrowser opens, then presses OK.</summary>
+    ''' <summary>In the selector that ShowBrowser opens: types the location by keyboard, searches
+    ''' with Find Now, picks these accounts, then presses OK.</summary>
     Friend Shared Sub PickInTheBrowser(ByVal Filter As String, ByVal ParamArray Accounts() As String)
         Dim Poll As New Timer With {.Interval = 200}
-        Dim Dismiss As Task(Of Boolean) = Nothing
+        Dim Dismiss As Task(Of Boolean) = Nothing, Typing As Task = Nothing
         AddHandler Poll.Tick, Sub()
                                   Dim Selector As frmAccountSelector = Application.OpenForms.OfType(Of frmAccountSelector).FirstOrDefault
                                   If Selector Is Nothing OrElse Selector.txtObjectTypes.Text = "" Then Return
@@ -56,17 +57,28 @@ Public Class AccountBrowserTests
                                       If Dismiss Is Nothing Then Dismiss = ClientStartTests.Answer("XIA was unable")
                                       Return
                                   End If
+                                  If Typing Is Nothing Then
+                                      Selector.txtAccountSource.Focus()
+                                      Selector.txtAccountSource.SelectAll()
+                                      Typing = Task.Run(Sub()
+                                                            ClientStartTests.Xdo("windowfocus --sync " & ClientStartTests.WindowAppears("Account Selector"))
+                                                            ClientStartTests.Xdo("type --delay 50 " & Location)
+                                                            Threading.Thread.Sleep(500)
+                                                        End Sub)
+                                  End If
+                                  If Not Typing.IsCompleted Then Return
                                   Poll.Stop()
-                                  Selector.txtAccountSource.Text = Location
+                                  If Selector.txtAccountSource.Text <> Location Then Selector.btnCancel.PerformClick() : Return
                                   Selector.txtSearchFilter.Text = Filter
-                                  Selector.EnumerateAccounts()
+                                  If Filter = "" Then ClientStartTests.Answer("Search without Filter")
+                                  Selector.btnFindNow.PerformClick()
                                   For Each Item As ListViewItem In Selector.lstvAccounts.Items
                                       If Not Accounts.Contains(Item.Tag.ToString) Then Continue For
                                       Selector.lstvAccounts.SelectedItems.Clear()
                                       Item.Selected = True
                                       GetType(frmAccountSelector).GetMethod("lstvAccounts_DoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Selector, New Object() {Selector.lstvAccounts, EventArgs.Empty})
                                   Next
-                                  Selector.btnOK.PerformClick()
+                                  If Selector.btnOK.Enabled Then Selector.btnOK.PerformClick() Else Selector.btnCancel.PerformClick()
                               End Sub
         Poll.Start()
     End Sub
