@@ -10,12 +10,13 @@ Partial Friend Class frmAccountLocations
 
     End Sub
 
+    ' Kept when OK is pressed: on Mono the tree has no selected node once the dialog has closed.
+    Private _SelectedLocation As String
+
     'Provide readonly property to show what location was selected by user.
     Public ReadOnly Property SelectedLocation() As String
         Get
-            ' A node must be selected; the Shown handler selects the local computer node before
-            ' the user can press OK.
-            Return tvLocations.SelectedNode.Text
+            Return _SelectedLocation
         End Get
     End Property
 
@@ -47,6 +48,7 @@ Partial Friend Class frmAccountLocations
         If tvLocations.SelectedNode Is Nothing Then
             MessageBox.Show("Please select a location to use", "XIA Server", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Else
+            _SelectedLocation = tvLocations.SelectedNode.Text
             Me.Close()
         End If
     End Sub

@@ -93,6 +93,26 @@ Public Class AccountBrowserTests
     End Sub
 
     <Fact>
+    Public Sub OKInLocationsHandsTheLocalComputerToTheSelector()
+        Using Selector As New frmAccountSelector
+            Selector.txtAccountSource.Text = Location
+            ' Mono lists no domains, and the local computer's list needs WinNT://: both error boxes are closed.
+            Dim Errors As Task(Of Boolean) = Task.Run(Function() ClientStartTests.Answer("Account Browser").Result AndAlso ClientStartTests.Answer("XIA was unable").Result)
+            Dim Poll As New Timer With {.Interval = 200}
+            AddHandler Poll.Tick, Sub()
+                                      Dim Locations As frmAccountLocations = Application.OpenForms.OfType(Of frmAccountLocations).FirstOrDefault
+                                      If Locations Is Nothing OrElse Locations.Cursor Is Cursors.WaitCursor Then Return
+                                      Poll.Stop()
+                                      Locations.btnOK.PerformClick()
+                                  End Sub
+            Poll.Start()
+            GetType(frmAccountSelector).GetMethod("btnSelectLocation_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Selector, New Object() {Nothing, EventArgs.Empty})
+            Assert.Equal(Environment.MachineName & " (Local Computer)", Selector.txtAccountSource.Text)
+            Assert.True(Errors.Result)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TheMachineTargetKeepsThePlainComputerName()
         RequireDirectory()
         Using Target As New XIALinks.frmMachineTarget
