@@ -268,6 +268,7 @@ Partial Public Class frmMaster
             frmHomePage.ShowDialog()
 
             'Need to reload the Homepage options
+            HomePageSettings = XIAShared.oXIALinksService.GET_HomePageSettings
             RenderHomePage()
 
         Catch ex As Exception

@@ -51,6 +51,7 @@ Public Class frmAbout
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        Me.DialogResult = DialogResult.OK
         Me.Dispose()
     End Sub
 

@@ -122,6 +122,7 @@ Public Class frmLicences
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        Me.DialogResult = DialogResult.OK
         Me.Dispose()
     End Sub
 

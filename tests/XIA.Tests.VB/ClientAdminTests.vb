@@ -260,6 +260,7 @@ Public Class ClientAdminTests
                                                  End Sub)
             Start.Invoke(Master, "EditHomePageSettings")
             Assert.Equal(Title, Server.GET_HomePageSettings.WelcomeTitle)
+            Assert.Equal(Title, Control(Of Label)(Master, "lblWelcomeTitle").Text)
         End Using
     End Sub
 
@@ -310,6 +311,15 @@ Public Class ClientAdminTests
         Assert.Equal("Product Not Licenced", Status)
         Assert.True(Refused.Result)
         Assert.False(Server.GET_IsLicenced)
+    End Sub
+
+    <Fact>
+    Public Sub TheMainWindowWorksAgainAfterTheLicencesDialog()
+        Using Master As frmMaster = AdminMaster()
+            Start.WhenOpen("XIA Links Licences", Sub(Dialog) Control(Of Button)(Dialog, "btnOK").PerformClick())
+            Start.Invoke(Master, "mnuTools_Licences_Click", Nothing, EventArgs.Empty)
+            Assert.True(Master.Enabled)
+        End Using
     End Sub
 
     <Fact>
