@@ -21,6 +21,8 @@ export XIA_SERVER_URL=http://127.0.0.1:8091/linksservice.asmx XIA_USER_SERVER=ht
 stubs/ActiveDirectory/start-directory.sh "$PWD/.test-directory" || exit 1
 # The client's registry (Mono keeps HKLM in files) for this run only.
 export MONO_REGISTRY_PATH=$PWD/.test-registry
+# The tests drive the client's file dialogs, which need the desktop folder (see start-client.sh).
+mkdir -p "$HOME/Desktop"
 RUNNER=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 OUT=$(mktemp)
 timeout 1200 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" tests/*/bin/Debug/XIA.Tests.*.dll -noappdomain -parallel none 2>&1 | tee "$OUT"

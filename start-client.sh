@@ -12,6 +12,8 @@ if [ -n "${1:-}" ]; then
 fi
 # The offline cache lives in $TEMP\XIALinks (Windows sets TEMP; here it is the temp folder).
 export MONO_IOMAP=all TEMP=${TEMP:-${TMPDIR:-/tmp}}
+# Mono's file dialog falls back to the desktop folder and stops there when it is missing.
+mkdir -p "$HOME/Desktop"
 if [ -n "${DISPLAY:-}" ]; then
   exec mono 006_XIALinks/src/bin/Debug/XIALinks.exe
 else

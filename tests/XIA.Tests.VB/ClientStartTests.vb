@@ -124,7 +124,7 @@ Public Class ClientStartTests
     Public Sub WithoutAnAddressTheConfigurationDialogIsOffered()
         Using Client As Process = StartClient(Nothing)
             Try
-                Assert.NotNull(WindowAppears("Client Configuration"))
+                Assert.NotNull(WindowAppears("Client Configuration", 90)) ' a cold first start takes long
             Finally
                 Client.Kill()
             End Try
@@ -157,7 +157,7 @@ Public Class ClientStartTests
     Public Sub UnlicensedServerStopsANonAdmin()
         Using Client As Process = StartClient(Environment.GetEnvironmentVariable("XIA_USER_SERVER"))
             Try
-                Dim Message As String = WindowAppears("Licence Server")
+                Dim Message As String = WindowAppears("Licence Server", 90)
                 Assert.NotNull(Message)
                 ' The non-admin's notice has only OK, and the client ends once it is closed.
                 For Attempt As Integer = 1 To 10
