@@ -6,16 +6,19 @@ cd "$(dirname "$0")"
 export MONO_IOMAP=all
 dotnet build XIALinks.slnx -nologo -v q || exit 1
 # The server the tests call: its own site folder, started fresh.
-# A second one runs as a plain account, whose callers are no XIA admins.
+# A second one runs as a plain account, whose callers are no XIA admins; its site folder lies
+# where that account can enter, wherever the clone is.
+USER_DIR=$(mktemp -d); chmod 755 "$USER_DIR"
 stop_all() {
   XIA_SITE=$PWD/.test-site ./start-server.sh stop
-  XIA_SITE=$PWD/.test-site-user ./start-server.sh stop
+  XIA_SITE=$USER_DIR/site ./start-server.sh stop
   stubs/ActiveDirectory/start-directory.sh stop "$PWD/.test-directory"
+  rm -rf "$USER_DIR"
 }
 trap stop_all EXIT
-rm -rf .test-site .test-site-user .test-registry
+rm -rf .test-site .test-registry
 XIA_SITE=$PWD/.test-site ./start-server.sh 8091 || exit 1
-XIA_SITE=$PWD/.test-site-user XIA_USER=nobody ./start-server.sh 8092 || exit 1
+XIA_SITE=$USER_DIR/site XIA_USER=nobody ./start-server.sh 8092 || exit 1
 export XIA_SERVER_URL=http://127.0.0.1:8091/linksservice.asmx XIA_USER_SERVER=http://127.0.0.1:8092/
 # The directory stand-in the account selector searches (slapd on 127.0.0.1:389).
 stubs/ActiveDirectory/start-directory.sh "$PWD/.test-directory" || exit 1

@@ -4,6 +4,7 @@
 # The server runs as the calling account: root is an XIA admin, a plain user is not.
 # XIA_SITE=DIR serves another site folder (the tests use their own); XIA_USER=NAME (as root)
 # runs the server as that account, e.g. XIA_USER=nobody for a server whose callers are not admins.
+# The site folder must then be one that account can enter.
 set -e
 cd "$(dirname "$0")"
 ROOT=$PWD; SITE=${XIA_SITE:-$ROOT/site}; RUN=$SITE.run
