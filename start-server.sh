@@ -49,7 +49,7 @@ http {
 CONF
 rm -f "$RUN/fastcgi.sock"
 AS=""; [ "$XUSER" != "$(id -un)" ] && AS="runuser -u $XUSER --"
-$AS env MONO_IOMAP=all HOME="$RUN" nohup fastcgi-mono-server4 /applications=/:"$SITE" /socket=unix:"$RUN/fastcgi.sock" \
+$AS env MONO_IOMAP=all HOME="$RUN" nohup fastcgi-mono-server4 /root="$SITE" /applications=/:"$SITE" /socket=unix:"$RUN/fastcgi.sock" \
   > "$RUN/fastcgi.log" 2>&1 &
 for i in $(seq 50); do [ -S "$RUN/fastcgi.sock" ] && break; sleep 0.2; done
 nginx -c "$RUN/nginx.conf" 2>/dev/null
