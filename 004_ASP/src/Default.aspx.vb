@@ -24,7 +24,7 @@ Partial Public Class _Default
     Dim sURL As String = Web.HttpContext.Current.Request.Url.ToString.ToLower().Trim()
     sURL = sURL.Replace("/default.aspx", "")
 
-    hypXIALinksURL.Text = sURL
+    hypXIALinksURL.Text = Web.HttpUtility.HtmlEncode(sURL)
     hypXIALinksURL.NavigateUrl = sURL
     ' These relative links resolve against the folder of the current page.
     hypXIAAPIURL.NavigateUrl = "linksservice.asmx"

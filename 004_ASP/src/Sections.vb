@@ -17,12 +17,12 @@ Public Class Sections
     ''' Adds a section to the list, checking for duplicates
     ''' </summary>
     ''' <param name="item">The section to add</param>
-    Protected Overloads Sub Insert(ByVal index As Integer, ByVal item As Section)
+    Public Overloads Sub Insert(ByVal index As Integer, ByVal item As Section)
 
         ' Loop through each item to see if it already exists
         For Each x As Section In Me
             ' Names are matched ignoring case, and a clash throws before the list is changed.
-            If x.SectionName.Trim.ToLower = item.SectionName.ToString.ToLower Then
+            If x.SectionName.Trim.ToLower = item.SectionName.ToString.Trim.ToLower Then
                 Throw New ApplicationException("You cannot add a Section called """ & item.SectionName & """ because a Section with this name already exists")
             End If
         Next

@@ -617,7 +617,7 @@ Public Class LinksService
         Section.SectionID = oLinksConfiguration.GetNextSectionID
 
         'Add the section
-        oLinksConfiguration.Sections.Add(Section)
+        oLinksConfiguration.Sections.Insert(oLinksConfiguration.Sections.Count, Section)
 
         'Write
         SaveConfiguration()
@@ -942,7 +942,7 @@ Public Class LinksService
         For Each oSection As Section In oLinksConfiguration.Sections
             If oSection.SectionID = Section.SectionID Then
                 oLinksConfiguration.Sections.Remove(oSection)
-                oLinksConfiguration.Sections.Add(Section)
+                oLinksConfiguration.Sections.Insert(oLinksConfiguration.Sections.Count, Section)
                 FoundMatch = True
                 Exit For
             End If

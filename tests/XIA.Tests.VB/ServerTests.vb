@@ -119,6 +119,12 @@ Public Class ServerTests
     End Sub
 
     <Fact>
+    Public Sub DefaultPageShowsTheClientAddressAsText()
+        Dim Page As String = New Net.WebClient().DownloadString(Environment.GetEnvironmentVariable("XIA_SERVER_URL").Replace("linksservice.asmx", "Default.aspx?q=1<2"))
+        Assert.Contains("?q=1&lt;2</a>", Page)
+    End Sub
+
+    <Fact>
     Public Sub UnlicensedServerRefusesApplicationsAndUnsignedLicences()
         Assert.False(Soap.Call(Of Boolean)("GET_IsLicenced"))
         Dim Refused = Assert.Throws(Of ApplicationException)(Sub() Soap.Call(Of Object)("GET_MyApplications"))
