@@ -133,9 +133,17 @@ namespace CALSANEX.XIA.Common.Windows.UI
             Image img = (Image)this.ActionPointImages.Images[this.ImageType.ToString()].Clone();
             if (this.Enabled == false)
             {
-                img = CALSANEX.XIA.Support.ImageSupport.ConvertToGreyScale(img);   
+                Image colour = img;
+                img = CALSANEX.XIA.Support.ImageSupport.ConvertToGreyScale(colour);
+                colour.Dispose();
             }
+            // The image shown before is this control's own copy, so it is released here.
+            Image previous = this.ActionPointImage.Image;
             this.ActionPointImage.Image = img;
+            if (previous != null)
+            {
+                previous.Dispose();
+            }
         }
 
 

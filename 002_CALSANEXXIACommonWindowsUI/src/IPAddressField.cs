@@ -64,16 +64,20 @@ namespace CALSANEX.XIA.Common.Windows.UI
         }
 
         /// <summary>
-        /// Parse throws on unparsable text before any octet box is touched, so a bad address leaves
-        /// the fields unchanged.
+        /// Parse throws on unparsable text, and an IPv6 address throws FormatException, before any
+        /// octet box is touched, so a bad address leaves the fields unchanged.
         /// </summary>
         public void RenderAddress(string Address)
         {
             //make sure address is valid
             IPAddress validAddress = IPAddress.Parse(Address);
+            if (validAddress.AddressFamily != System.Net.Sockets.AddressFamily.InterNetwork)
+            {
+                throw new FormatException(Address + " is not an IPv4 address");
+            }
 
-            //split the address using "."
-            string[] address = Address.ToString().Split('.');
+            //split the parsed address using ".", so a short form such as "10.1" fills all four boxes
+            string[] address = validAddress.ToString().Split('.');
 
             //configure the label.text's
             this.txtFirstOctet.Text = address[0];
@@ -149,8 +153,8 @@ namespace CALSANEX.XIA.Common.Windows.UI
             }
 
 
-            //allow only 0-9's
-            if (e.KeyCode >= System.Windows.Forms.Keys.D0 && e.KeyCode <= System.Windows.Forms.Keys.D9)
+            //allow only 0-9's; with Shift the top-row keys type symbols
+            if (!e.Shift && e.KeyCode >= System.Windows.Forms.Keys.D0 && e.KeyCode <= System.Windows.Forms.Keys.D9)
             {
                 return true;
             }
@@ -189,10 +193,12 @@ namespace CALSANEX.XIA.Common.Windows.UI
             TextBox TargetField = (TextBox) sender;
             
             // Three digits complete an octet. A value over MaxOctet, for example 300 with masks
-            // off, becomes 254, and an octet within range advances focus.
-            if (TargetField.Text.Length == 3)
+            // off, becomes 254, and an octet within range advances focus. Three characters that
+            // are no number (pasted text) stay as they are, and IsValid refuses them.
+            int octet;
+            if (TargetField.Text.Length == 3 && int.TryParse(TargetField.Text, out octet))
             {
-                if (int.Parse(TargetField.Text) > this.MaxOctet)
+                if (octet > this.MaxOctet)
                 {
                     // Setting Text re-enters this handler with a three-digit value in range, which
                     // moves focus forward. The Focus call below brings focus back to this box, and
@@ -201,7 +207,7 @@ namespace CALSANEX.XIA.Common.Windows.UI
                     TargetField.Focus();
                     TargetField.SelectionStart = 0;
 
-                    MessageBox.Show(string.Format(Resources.IPAddressField.InvalidOctet, TargetField.Text, this.MinOctet, this.MaxOctet), "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
+                    MessageBox.Show(string.Format(Resources.IPAddressField.InvalidOctet, octet, this.MinOctet, this.MaxOctet), "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation);
                 }
                 else
                 {

@@ -58,11 +58,13 @@ namespace CALSANEX.XIA.Common.Windows.UI
             {
                 e.Handled = true;
             }
+            base.OnKeyPress(e);
         }
 
         protected override void OnKeyDown(System.Windows.Forms.KeyEventArgs e)
         {
             ValidKeyPress = ValidateKeyPress(e);
+            base.OnKeyDown(e);
         }
 
         private bool ValidateKeyPress(System.Windows.Forms.KeyEventArgs e)
@@ -79,8 +81,8 @@ namespace CALSANEX.XIA.Common.Windows.UI
                 return true;
             }
 
-            //allow only 0-9's
-            if (e.KeyCode >= System.Windows.Forms.Keys.D0 && e.KeyCode <= System.Windows.Forms.Keys.D9)
+            //allow only 0-9's; with Shift the top-row keys type symbols
+            if (!e.Shift && e.KeyCode >= System.Windows.Forms.Keys.D0 && e.KeyCode <= System.Windows.Forms.Keys.D9)
             {
                 return true;
             }

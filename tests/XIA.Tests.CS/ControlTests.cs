@@ -17,6 +17,8 @@ namespace XIA.Tests.CS
             Assert.Equal("192.168.10.20", field.Address);
             Assert.Throws<FormatException>(() => field.RenderAddress("300.1.1.1"));
             Assert.Equal("192.168.10.20", field.Address);
+            field.Controls.Find("txtFirstOctet", true).Single().Text = "1a2";
+            Assert.False(field.IsValid);
         }
 
         [Fact]
@@ -59,6 +61,12 @@ namespace XIA.Tests.CS
             Assert.True(box.Type(Keys.NumPad3, '3'));
             Assert.False(box.Type(Keys.A, 'a'));
             Assert.False(box.Type(Keys.OemPeriod, '.'));
+            Assert.False(box.Type(Keys.D5 | Keys.Shift, '%'));
+            int raised = 0;
+            box.KeyDown += (s, e) => raised++;
+            box.KeyPress += (s, e) => raised++;
+            box.Type(Keys.D1, '1');
+            Assert.Equal(2, raised);
             box.Text = "12x";
             Assert.Equal(0, box.Value);
             box.Text = "3000000000";
