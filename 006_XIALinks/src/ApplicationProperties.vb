@@ -470,6 +470,7 @@ Public Class ApplicationProperties
             Me.lvPreviewIcon.Items.Clear()
             Dim oIcon As Icon = IconExtraction.GetLargeIcon(Me.txtSpecificIconPath.Text)
             Me.imglApplication.Images.Add(oIcon)
+            oIcon.Dispose()
             Dim oItem As ListViewItem
             oItem = Me.lvPreviewIcon.Items.Add(Me.txtApplicationName.Text, 0)
         Catch ex As Exception

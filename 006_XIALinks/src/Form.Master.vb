@@ -188,8 +188,10 @@ Partial Public Class frmMaster
                 iWidth = 200
                 iHeight = 200
                 ' The picture is previewed before the user decides. On No, or on any error, the
-                ' image captured before the dialog is put back.
-                pbCoverImage.Image = Bitmap.FromFile(dlg.FileName)
+                ' image captured before the dialog is put back. The preview is released after
+                ' the choice, which unlocks the file.
+                newImage = CType(Bitmap.FromFile(dlg.FileName), Bitmap)
+                pbCoverImage.Image = newImage
                 If MessageBox.Show("Would you like to keep this Image?",
                            "Save Image",
                            MessageBoxButtons.YesNo,
@@ -201,6 +203,7 @@ Partial Public Class frmMaster
                 Else
                     pbCoverImage.Image = imgCurrent
                 End If
+                newImage.Dispose()
             End If
 
         Catch ex As Exception

@@ -34,7 +34,7 @@ Public Class FormSupport
         If Path.StartsWith("%") Then Exit Sub
 
         If Not Path.StartsWith("\\") And Not (IO.Path.DirectorySeparatorChar = "/"c And Path.StartsWith("/")) Then
-            If Not Path.Substring(1, 1) = ":" Then Throw New ApplicationException("Path not valid - invalid start characters")
+            If Path.Length < 2 OrElse Not Path.Substring(1, 1) = ":" Then Throw New ApplicationException("Path not valid - invalid start characters")
         End If
         If Not System.IO.Path.IsPathRooted(Path) Then Throw New ApplicationException("Invalid Path - not rooted")
     End Sub

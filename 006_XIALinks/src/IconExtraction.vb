@@ -4,6 +4,7 @@ Imports System.IO
 Public Class IconExtraction
 
     Private Declare Function SHGetFileInfo Lib "shell32.dll" Alias "SHGetFileInfo" (ByVal pszPath As String, ByVal dwFileAttributes As Integer, ByRef psfi As SHFILEINFO, ByVal cbFileInfo As Integer, ByVal uFlags As Integer) As IntPtr
+    Private Declare Function DestroyIcon Lib "user32.dll" Alias "DestroyIcon" (ByVal hIcon As IntPtr) As Boolean
 
     Private Structure SHFILEINFO
         Public hIcon As IntPtr ' : icon 
@@ -45,6 +46,9 @@ Public Class IconExtraction
         Dim fi As SHFILEINFO = New SHFILEINFO()
         ' The return value is ignored; the icon comes only from the hIcon field the call fills in.
         SHGetFileInfo(Filename, 0, fi, Marshal.SizeOf(fi), CInt(SHGFI_ICON Or IconSize))
-        Return Icon.FromHandle(fi.hIcon)
+        ' The shell's handle is copied into an icon of its own and then destroyed.
+        Dim oIcon As Icon = CType(Icon.FromHandle(fi.hIcon).Clone(), Icon)
+        DestroyIcon(fi.hIcon)
+        Return oIcon
     End Function
 End Class

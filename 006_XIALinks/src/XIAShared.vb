@@ -162,15 +162,17 @@ Public Class XIAShared
     Private Shared Function GetSetting(ByVal SettingName As String) As XIASetting
         Dim oSetting As New XIASetting
         Try
-            Dim Key As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Policies\CALSANEX Solutions\XIALinks")
-            oSetting.Value = Key.GetValue(SettingName).ToString
+            Using Key As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Policies\CALSANEX Solutions\XIALinks")
+                oSetting.Value = Key.GetValue(SettingName).ToString
+            End Using
             Log("Located setting " & SettingName & " in Group Policy with value " & oSetting.Value)
             oSetting.ViaGPO = True
         Catch ex As Exception
             Log("Could not locate setting: " & SettingName & " in Group Policy")
             Try
-                Dim Key As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\CALSANEX Solutions\XIALinks")
-                oSetting.Value = Key.GetValue(SettingName).ToString
+                Using Key As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\CALSANEX Solutions\XIALinks")
+                    oSetting.Value = Key.GetValue(SettingName).ToString
+                End Using
                 Log("Located setting " & SettingName & " from the Registry with value " & oSetting.Value)
                 oSetting.ViaGPO = False
             Catch ex1 As Exception

@@ -84,15 +84,15 @@ Public Class frmClientConfiguration
             If (ex.GetType Is GetType(System.UnauthorizedAccessException)) = True Then
                 msg = String.Format(My.Resources.Configuration.CommitSettingsAccessDenied, ex.Message)
             End If
-            MessageBox.Show(msg, My.Resources.Configuration.CannotCommitSettings, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Throw New ApplicationException(msg, ex)
         Finally
             If reg Is Nothing = False Then
                 reg.Close()
             End If
         End Try
 
-        ' Registry errors are shown above and not rethrown, so the OK button only stays open on
-        ' validation errors.
+        ' A registry error is thrown on to the caller like a validation error, so OK leaves the
+        ' dialog open and Apply stays enabled.
         Me.btnApply.Enabled = False
 
     End Sub
@@ -195,6 +195,10 @@ Public Class frmClientConfiguration
 
         Catch ex As Exception
             MessageBox.Show("Could not toggle Logging: " & ex.Message, "Error Setting Logging", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Finally
+            If reg Is Nothing = False Then
+                reg.Close()
+            End If
         End Try
 
     End Sub

@@ -89,6 +89,7 @@ Public Class frmHomePageProperties
         oHomePageSettings.ExpandAllSections = chkExpandAllSections.Checked
 
         XIAShared.oXIALinksService.SET_HomePageSettings(oHomePageSettings)
+        HasUpdated = True
 
         btnApply.Enabled = False
     End Sub

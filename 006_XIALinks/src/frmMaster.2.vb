@@ -256,9 +256,9 @@ Partial Public Class frmMaster
             GetServerURL()
             GetSettings()
             If XIAShared.UseLargeFonts Then
-                tvMenuTree.Font = New Font(tvMenuTree.Font.Name, 12, FontStyle.Regular)
+                If tvMenuTree.Font.Size <> 12 Then tvMenuTree.Font = New Font(tvMenuTree.Font.Name, 12, FontStyle.Regular)
             Else
-                tvMenuTree.Font = New Font(tvMenuTree.Font.Name, 8.5, FontStyle.Regular)
+                If tvMenuTree.Font.Size <> 8.5 Then tvMenuTree.Font = New Font(tvMenuTree.Font.Name, 8.5, FontStyle.Regular)
             End If
             Me.Cursor = Cursors.WaitCursor
             ' When offline, IsXIAAdmin keeps whatever value it had after the previous render.

@@ -74,6 +74,7 @@ Partial Public Class frmMaster
                         Log(" - Extracting Icon from specific file " & oApplication.SpecificIconPath)
                         Dim oIcon As Drawing.Icon = IconExtraction.GetLargeIcon(oApplication.SpecificIconPath)
                         imglApplications.Images.Add(oIcon)
+                        oIcon.Dispose()
                         oApplication.IconIndex = imglApplications.Images.Count - 1
                     End If
                 Else
@@ -115,6 +116,7 @@ Partial Public Class frmMaster
                                 ' appends a new image rather than reusing one, so indexes only
                                 ' grow.
                                 imglApplications.Images.Add(oIcon)
+                                oIcon.Dispose()
                                 oApplication.IconIndex = imglApplications.Images.Count - 1
 
                             Catch ex As Exception
@@ -142,6 +144,7 @@ Partial Public Class frmMaster
                         Else
                             Dim oIcon As Drawing.Icon = IconExtraction.GetLargeIcon(oApplication.SpecificIconPath)
                             imglApplications.Images.Add(oIcon)
+                            oIcon.Dispose()
                             oApplication.IconIndex = imglApplications.Images.Count - 1
                         End If
                     Catch ex As Exception
@@ -158,6 +161,7 @@ Partial Public Class frmMaster
                     Try
                         Dim oIcon As Drawing.Icon = IconExtraction.GetLargeIcon(oApplication.SpecificIconPath)
                         imglApplications.Images.Add(oIcon)
+                        oIcon.Dispose()
                         oApplication.IconIndex = imglApplications.Images.Count - 1
 
                     Catch ex As Exception
@@ -168,8 +172,8 @@ Partial Public Class frmMaster
     End Sub
 
     ''' <summary>
-    ''' IntPtr.Size reflects the bitness of this process, not of Windows. A 32-bit process on 64-bit
-    ''' Windows gets 4, so it passes the x86 test and fails the x64 test.
+    ''' The x86 test uses IntPtr.Size, the bitness of this process; the x64 test asks whether Windows
+    ''' is 64-bit, so a 32-bit process on 64-bit Windows passes both.
     ''' </summary>
     Public Function CheckRequirements(ByVal Application As XIALinksService.ClientApplication) As Boolean
 
@@ -178,7 +182,7 @@ Partial Public Class frmMaster
             Return False
         End If
 
-        If Application.Requirements.Architecture = XIALinksService.ArchitectureType.x64 AndAlso IntPtr.Size <> 8 Then
+        If Application.Requirements.Architecture = XIALinksService.ArchitectureType.x64 AndAlso Not Environment.Is64BitOperatingSystem Then
             Log("The application is targeted to x64 systems only and this is a 32bit platform")
             Return False
         End If
