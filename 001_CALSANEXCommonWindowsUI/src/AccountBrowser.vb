@@ -106,7 +106,8 @@ Public Class AccountBrowser
         oAccountsSelected = frmAS.AccountsSelected
 
         'Return result of dialog (Ok/Cancel)
-        Return frmAS.DialogResult
+        ShowBrowser = frmAS.DialogResult
+        frmAS.Dispose()
     End Function
 
 End Class

@@ -86,7 +86,7 @@ Partial Friend Class frmAccountLocations
             ' This throws when no domain can be reached; the Catch shows the message and the tree
             ' keeps whatever nodes were already added.
             Dim CurrentDomain As DirectoryServices.ActiveDirectory.Domain = DirectoryServices.ActiveDirectory.Domain.GetCurrentDomain
-            Dim CurrentForest As DirectoryServices.ActiveDirectory.Forest = DirectoryServices.ActiveDirectory.Domain.GetCurrentDomain.Forest
+            Dim CurrentForest As DirectoryServices.ActiveDirectory.Forest = CurrentDomain.Forest
 
             Dim dom As DirectoryServices.ActiveDirectory.Domain
             Dim x As TreeNode
@@ -117,6 +117,8 @@ Partial Friend Class frmAccountLocations
                 ForestNode.ImageIndex = 2
                 ForestNode.SelectedImageIndex = 2
             Next
+            CurrentForest.Dispose()
+            CurrentDomain.Dispose()
 
 
             'Remove EntireDirectory Node if empty

@@ -136,6 +136,7 @@ Friend Class frmAccountSelector
                 ListItem = Me.lstvAccounts.Items.Add(User.Name, 0)
                 ListItem.Tag = User.Name
                 ListItem.SubItems.Add("User")
+                User.Dispose()
             Next
             ' The filter is removed after each pass; otherwise the group pass would also match
             ' users.
@@ -149,10 +150,11 @@ Friend Class frmAccountSelector
                 ListItem = Me.lstvAccounts.Items.Add(Group.Name, 1)
                 ListItem.Tag = Group.Name
                 ListItem.SubItems.Add("Group")
-
+                Group.Dispose()
             Next
             AdMatcher.Children.SchemaFilter.Remove("group")
         End If
+        AdMatcher.Dispose()
 
     End Sub
 
@@ -198,6 +200,9 @@ Friend Class frmAccountSelector
             End If
 
         Next
+        users.Dispose()
+        objSearcher.SearchRoot.Dispose()
+        objSearcher.Dispose()
 
     End Sub
 
@@ -213,8 +218,8 @@ Friend Class frmAccountSelector
 
     Private Sub lstvAccounts_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstvAccounts.DoubleClick
         If Me.lstvAccounts.SelectedItems.Count <> 0 Then
-            ' A separator is appended first unless the text is empty or already ends in ";".
-            If Not Me.txtSelectedAccounts.Text = "" AndAlso Me.txtSelectedAccounts.Text.Trim.Substring(Me.txtSelectedAccounts.Text.Trim.Length - 1, 1) <> ";" Then Me.txtSelectedAccounts.Text = Me.txtSelectedAccounts.Text & "; "
+            ' A separator is appended first unless the text is blank or already ends in ";".
+            If Not Me.txtSelectedAccounts.Text.Trim = "" AndAlso Me.txtSelectedAccounts.Text.Trim.Substring(Me.txtSelectedAccounts.Text.Trim.Length - 1, 1) <> ";" Then Me.txtSelectedAccounts.Text = Me.txtSelectedAccounts.Text & "; "
             Dim strDirectory As String = ""
             ' Domain accounts are prefixed with "SOURCE\". Local and computer accounts get no
             ' prefix.
