@@ -67,7 +67,7 @@ Partial Friend Class frmAccountLocations
 
         Try
             'Clear the locations treeview
-            tvLocations.[Nodes].Clear()
+            tvLocations.Nodes.Clear()
 
             'Add Local Computer Node and set as selectednode
             Dim LocalMachine As TreeNode = tvLocations.Nodes.Add(My.Computer.Name + " (Local Computer)")
@@ -89,12 +89,12 @@ Partial Friend Class frmAccountLocations
             Dim CurrentForest As DirectoryServices.ActiveDirectory.Forest = CurrentDomain.Forest
 
             Dim dom As DirectoryServices.ActiveDirectory.Domain
-            Dim x As TreeNode
+            Dim DomainNode As TreeNode
 
             For Each dom In CurrentForest.Domains
-                x = SearchRootNode.Nodes.Add(dom.Name)
-                x.ImageIndex = 2
-                x.SelectedImageIndex = 2
+                DomainNode = SearchRootNode.Nodes.Add(dom.Name)
+                DomainNode.ImageIndex = 2
+                DomainNode.SelectedImageIndex = 2
             Next dom
 
             ' Enumerate all trusted domains in all trusting forests
@@ -103,8 +103,7 @@ Partial Friend Class frmAccountLocations
             ' Trust target names are sorted with the default comparer and added as top-level nodes
             ' after Entire Directory.
             For Each infoTR In CurrentDomain.GetAllTrustRelationships
-                Dim DomainName As String = infoTR.TargetName
-                Locations.Add(DomainName)
+                Locations.Add(infoTR.TargetName)
             Next infoTR
 
             'Sort the collection

@@ -9,7 +9,7 @@ Friend Class frmAccountSelector
             AccountsSelected = New StringCollection
             ' Entries are split on ";", trimmed, and blank ones dropped, keeping order and
             ' duplicates. For example "DOM\a; ; DOM\b; " yields "DOM\a" and "DOM\b".
-            AccountList = txtSelectedAccounts.Text.Split(Char.Parse(";"))
+            AccountList = txtSelectedAccounts.Text.Split(";"c)
             For Each strAcc In AccountList
                 strAcc = strAcc.Trim
                 If strAcc <> "" Then AccountsSelected.Add(strAcc)
@@ -74,7 +74,6 @@ Friend Class frmAccountSelector
     ''' </summary>
     Public Sub EnumerateAccounts()
         Try
-            Dim ListItem As System.Windows.Forms.ListViewItem = Nothing
             Me.Cursor = Cursors.WaitCursor
             Me.lstvAccounts.Items.Clear()
 
@@ -127,12 +126,12 @@ Friend Class frmAccountSelector
 
     Public Sub EnumerateNT(ByVal DomainName As String, ByVal AccountType As String)
         Dim ListItem As ListViewItem
-        Dim AdMatcher As New System.DirectoryServices.DirectoryEntry("WinNT://" & DomainName & "," & AccountType)
+        Dim NTEntry As New System.DirectoryServices.DirectoryEntry("WinNT://" & DomainName & "," & AccountType)
 
 
         If ShowUsers Then
-            AdMatcher.Children.SchemaFilter.Add("user")
-            For Each User As System.DirectoryServices.DirectoryEntry In AdMatcher.Children
+            NTEntry.Children.SchemaFilter.Add("user")
+            For Each User As System.DirectoryServices.DirectoryEntry In NTEntry.Children
                 ListItem = Me.lstvAccounts.Items.Add(User.Name, 0)
                 ListItem.Tag = User.Name
                 ListItem.SubItems.Add("User")
@@ -140,21 +139,21 @@ Friend Class frmAccountSelector
             Next
             ' The filter is removed after each pass; otherwise the group pass would also match
             ' users.
-            AdMatcher.Children.SchemaFilter.Remove("user")
+            NTEntry.Children.SchemaFilter.Remove("user")
         End If
 
 
         If ShowGroups Then
-            AdMatcher.Children.SchemaFilter.Add("group")
-            For Each Group As System.DirectoryServices.DirectoryEntry In AdMatcher.Children
+            NTEntry.Children.SchemaFilter.Add("group")
+            For Each Group As System.DirectoryServices.DirectoryEntry In NTEntry.Children
                 ListItem = Me.lstvAccounts.Items.Add(Group.Name, 1)
                 ListItem.Tag = Group.Name
                 ListItem.SubItems.Add("Group")
                 Group.Dispose()
             Next
-            AdMatcher.Children.SchemaFilter.Remove("group")
+            NTEntry.Children.SchemaFilter.Remove("group")
         End If
-        AdMatcher.Dispose()
+        NTEntry.Dispose()
 
     End Sub
 
@@ -166,9 +165,8 @@ Friend Class frmAccountSelector
         objSearcher.PageSize = 500
 
         '// get search results
-        Dim users As System.DirectoryServices.SearchResultCollection
-        Dim user As System.DirectoryServices.SearchResult
-        Dim displayName, account As String
+        Dim results As System.DirectoryServices.SearchResultCollection
+        Dim result As System.DirectoryServices.SearchResult
         Dim oListViewItem As System.Windows.Forms.ListViewItem
 
         objSearcher.Filter = SearcherFilter
@@ -177,17 +175,16 @@ Friend Class frmAccountSelector
 
         objSearcher.PropertiesToLoad.AddRange(New String() {"sAMAccountName", "displayName", "name", "cn", "sn"})
         '//run the search
-        users = objSearcher.FindAll()
+        results = objSearcher.FindAll()
 
         Dim myCount As Int64 = 0
-        For Each user In users
+        For Each result In results
             myCount += 1
-            displayName = ""
             ' "name" and "sAMAccountName" are read at index 0. An entry lacking either throws,
             ' which ends the whole enumeration in the handler of EnumerateAccounts.
-            oListViewItem = Me.lstvAccounts.Items.Add(user.Properties("name")(0).ToString, ImageIndex)
-            oListViewItem.Tag = user.Properties("sAMAccountName")(0).ToString
-            oListViewItem.SubItems.Add(user.Properties("sAMAccountName")(0).ToString)
+            oListViewItem = Me.lstvAccounts.Items.Add(result.Properties("name")(0).ToString, ImageIndex)
+            oListViewItem.Tag = result.Properties("sAMAccountName")(0).ToString
+            oListViewItem.SubItems.Add(result.Properties("sAMAccountName")(0).ToString)
             oListViewItem.SubItems.Add(AccountType)
             ' Every 100 results the form repaints and pumps messages so the list fills visibly
             ' during long searches.
@@ -200,7 +197,7 @@ Friend Class frmAccountSelector
             End If
 
         Next
-        users.Dispose()
+        results.Dispose()
         objSearcher.SearchRoot.Dispose()
         objSearcher.Dispose()
 
@@ -247,13 +244,13 @@ Friend Class frmAccountSelector
 
     Private Sub btnSelectLocation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectLocation.Click
 
-        Dim SelectedAccount As String
+        Dim SelectedLocation As String
 
-        SelectedAccount = New frmAccountLocations().ShowDialog()
+        SelectedLocation = New frmAccountLocations().ShowDialog()
 
         ' Nothing leaves the current source and list unchanged.
-        If Not SelectedAccount Is Nothing Then
-            Me.txtAccountSource.Text = SelectedAccount
+        If Not SelectedLocation Is Nothing Then
+            Me.txtAccountSource.Text = SelectedLocation
 
             ' Directory sources wait for Find Now with a filter. Other sources are listed at once.
             If Me.txtAccountSource.Text.Contains(".") Then
