@@ -93,12 +93,12 @@ namespace CALSANEX.XIA.Common.Windows.UI
         {
             get
             {
-                IPAddress addy;
+                IPAddress parsedAddress;
                 string address = "{0}.{1}.{2}.{3}";
                 address = string.Format(address, this.txtFirstOctet.Text, this.txtSecondOctet.Text, this.txtThirdOctet.Text, this.txtFourthOctet.Text);
                 // An empty box produces text like "10..1.2", which fails to parse, so the address
                 // counts as invalid until every box is filled.
-                return IPAddress.TryParse(address, out addy);
+                return IPAddress.TryParse(address, out parsedAddress);
             }
         }
 
@@ -114,7 +114,7 @@ namespace CALSANEX.XIA.Common.Windows.UI
                 address = string.Format(address, this.txtFirstOctet.Text, this.txtSecondOctet.Text, this.txtThirdOctet.Text, this.txtFourthOctet.Text);
                 // Throws FormatException when the octets do not form an address, so callers check
                 // IsValid first.
-                IPAddress validAddress = IPAddress.Parse(address);  //validates the string is valid
+                IPAddress.Parse(address);  //validates the string is valid
                 return address;
             }
         }
@@ -178,7 +178,7 @@ namespace CALSANEX.XIA.Common.Windows.UI
             }
 
             //if the target field is filled and "." is pressed - move to the next control
-            if (e.KeyChar == char.Parse(".") && TargetField.SelectionLength == 0 && TargetField.Text.Length != 0)
+            if (e.KeyChar == '.' && TargetField.SelectionLength == 0 && TargetField.Text.Length != 0)
             {
                 if (TargetField.Text == "")
                 {

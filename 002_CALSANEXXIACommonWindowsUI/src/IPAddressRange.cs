@@ -100,35 +100,35 @@ namespace CALSANEX.XIA.Common.Windows.UI
                 }
 
                 //check to make sure that end is greater than start
-                if (Convert.ToInt32(this.EndAddressField.IPAddress.GetAddressBytes()[0]) > Convert.ToInt32(this.StartAddressField.IPAddress.GetAddressBytes()[0]))
+                if (this.EndAddressField.IPAddress.GetAddressBytes()[0] > this.StartAddressField.IPAddress.GetAddressBytes()[0])
                 {
                     return true;
                 }
-                else if (Convert.ToInt32(this.EndAddressField.IPAddress.GetAddressBytes()[0]) < Convert.ToInt32(this.StartAddressField.IPAddress.GetAddressBytes()[0]))
+                else if (this.EndAddressField.IPAddress.GetAddressBytes()[0] < this.StartAddressField.IPAddress.GetAddressBytes()[0])
                 {
                     return false;
                 }
-                else if (Convert.ToInt32(this.EndAddressField.IPAddress.GetAddressBytes()[1]) > Convert.ToInt32(this.StartAddressField.IPAddress.GetAddressBytes()[1]))
+                else if (this.EndAddressField.IPAddress.GetAddressBytes()[1] > this.StartAddressField.IPAddress.GetAddressBytes()[1])
                 {
                     return true;
                 }
-                else if (Convert.ToInt32(this.EndAddressField.IPAddress.GetAddressBytes()[1]) < Convert.ToInt32(this.StartAddressField.IPAddress.GetAddressBytes()[1]))
+                else if (this.EndAddressField.IPAddress.GetAddressBytes()[1] < this.StartAddressField.IPAddress.GetAddressBytes()[1])
                 {
                     return false;
                 }
-                else if (Convert.ToInt32(this.EndAddressField.IPAddress.GetAddressBytes()[2]) > Convert.ToInt32(this.StartAddressField.IPAddress.GetAddressBytes()[2]))
+                else if (this.EndAddressField.IPAddress.GetAddressBytes()[2] > this.StartAddressField.IPAddress.GetAddressBytes()[2])
                 {
                     return true;
                 }
-                else if (Convert.ToInt32(this.EndAddressField.IPAddress.GetAddressBytes()[2]) < Convert.ToInt32(this.StartAddressField.IPAddress.GetAddressBytes()[2]))
+                else if (this.EndAddressField.IPAddress.GetAddressBytes()[2] < this.StartAddressField.IPAddress.GetAddressBytes()[2])
                 {
                     return false;
                 }
-                else if (Convert.ToInt32(this.EndAddressField.IPAddress.GetAddressBytes()[3]) > Convert.ToInt32(this.StartAddressField.IPAddress.GetAddressBytes()[3]))
+                else if (this.EndAddressField.IPAddress.GetAddressBytes()[3] > this.StartAddressField.IPAddress.GetAddressBytes()[3])
                 {
                     return true;
                 }
-                else if (Convert.ToInt32(this.EndAddressField.IPAddress.GetAddressBytes()[3]) < Convert.ToInt32(this.StartAddressField.IPAddress.GetAddressBytes()[3]))
+                else if (this.EndAddressField.IPAddress.GetAddressBytes()[3] < this.StartAddressField.IPAddress.GetAddressBytes()[3])
                 {
                     return false;
                 }

@@ -75,7 +75,7 @@ namespace CALSANEX.XIA.Common.Windows.UI
 		protected override void OnKeyDown(KeyEventArgs e)
 		{
 			// Multiline text boxes ignore Ctrl+A by default, so selection is done here.
-			if( e.Control && e.KeyCode.ToString() == "A" )
+			if( e.Control && e.KeyCode == Keys.A )
 			{
 				SelectionStart = 0;
 				SelectionLength = TextLength;
