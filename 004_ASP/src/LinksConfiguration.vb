@@ -135,8 +135,7 @@ Public Class LinksConfiguration
             sr = New StreamReader(FilePath)
 
             Dim FileSerializer As New XmlSerializer(GetType(LinksConfiguration))
-            Dim app As LinksConfiguration = CType(FileSerializer.Deserialize(sr), LinksConfiguration)
-            Return app
+            Return CType(FileSerializer.Deserialize(sr), LinksConfiguration)
         Catch ex As Exception
             Throw
         Finally
@@ -160,9 +159,7 @@ Public Class LinksConfiguration
         If XMLData = "" Then Throw New ArgumentException("The XML Data provided to load is not valid")
         Dim r As New StringReader(XMLData)
         Dim FileSerializer As New XmlSerializer(GetType(LinksConfiguration))
-        Dim app As LinksConfiguration = CType(FileSerializer.Deserialize(r), LinksConfiguration)
-
-        Return app
+        Return CType(FileSerializer.Deserialize(r), LinksConfiguration)
     End Function
 
     ''' <summary>
@@ -175,10 +172,10 @@ Public Class LinksConfiguration
         ' Every type in the object graph must be marked Serializable, which is why the
         ' configuration classes carry the attribute. The result is an Object that the caller
         ' casts.
-        Dim bf2 As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
-        bf2.Serialize(TempStorage, CloneThis)
+        Dim Formatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+        Formatter.Serialize(TempStorage, CloneThis)
         TempStorage.Position = 0
-        Dim CloneData As Object = bf2.Deserialize(TempStorage)
+        Dim CloneData As Object = Formatter.Deserialize(TempStorage)
         TempStorage.Close()
         TempStorage.Dispose()
         Return CloneData
@@ -191,8 +188,7 @@ Public Class LinksConfiguration
     ''' </summary>
     Public Shared ReadOnly Property Version() As String
         Get
-            Dim V As Version = System.Reflection.Assembly.GetExecutingAssembly.GetName.Version
-            Return V.ToString
+            Return System.Reflection.Assembly.GetExecutingAssembly.GetName.Version.ToString
         End Get
     End Property
 

@@ -18,11 +18,11 @@ Public Class Section
     ''' names that differ only in case compare equal. Passing anything but a Section throws.
     ''' </summary>
     Public Function CompareTo(ByVal obj As Object) As Integer Implements IComparable.CompareTo
-        Dim CompariesTo As Section = CType(obj, Section)
+        Dim OtherSection As Section = CType(obj, Section)
 
-        If SectionName.ToLower > CompariesTo.SectionName.ToLower Then
+        If SectionName.ToLower > OtherSection.SectionName.ToLower Then
             Return 1
-        ElseIf SectionName.ToLower < CompariesTo.SectionName.ToLower Then
+        ElseIf SectionName.ToLower < OtherSection.SectionName.ToLower Then
             Return -1
         Else
             Return 0

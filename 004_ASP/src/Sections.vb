@@ -22,7 +22,7 @@ Public Class Sections
         ' Loop through each item to see if it already exists
         For Each x As Section In Me
             ' Names are matched ignoring case, and a clash throws before the list is changed.
-            If x.SectionName.Trim.ToLower = item.SectionName.ToString.Trim.ToLower Then
+            If x.SectionName.Trim.ToLower = item.SectionName.Trim.ToLower Then
                 Throw New ApplicationException("You cannot add a Section called """ & item.SectionName & """ because a Section with this name already exists")
             End If
         Next
@@ -88,8 +88,8 @@ Public Class Sections
         ' Any section whose parent no longer exists moves to parent 0. Only the direct children of
         ' a removed section move; their own children keep them as parent.
         For Each x As Section In Me
-            Dim S As Section = FindByID(x.ParentSectionID)
-            If S Is Nothing Then
+            Dim ParentSection As Section = FindByID(x.ParentSectionID)
+            If ParentSection Is Nothing Then
                 x.ParentSectionID = 0
             End If
         Next

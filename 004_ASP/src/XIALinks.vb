@@ -228,9 +228,7 @@ Public Class LinksService
     <WebMethod(Description:="Determines if the currently connected user is a XIA Administrator")> _
     Public Function GET_ISXIAAdmin() As Boolean
 
-        Dim Result As Boolean = LinksConfiguration.ISXIAAdmin
-
-        Return Result
+        Return LinksConfiguration.ISXIAAdmin
 
     End Function
 
@@ -297,9 +295,7 @@ Public Class LinksService
     ' -----------------------------------------------------------------------------------------------
     <WebMethod(Description:="Returns an array of Application objects that this user is allowed to view")> _
     Public Function GET_MyApplications() As MyApplications
-        Dim MyApplications As MyApplications = GET_MyApplicationsEx(GET_MyMachineName)
-
-        Return MyApplications
+        Return GET_MyApplicationsEx(GET_MyMachineName)
     End Function
 
 
@@ -497,9 +493,7 @@ Public Class LinksService
         If GET_ISXIAAdmin() = False Then Throw New ApplicationException("Only XIA Administrators can use this function.")
 
         'Set up the new XIA Application Target Object that will be returned to the calling code 
-        Dim ApplicationTarget As New ApplicationTarget
-
-        Return ApplicationTarget
+        Return New ApplicationTarget
 
     End Function
     ' -----------------------------------------------------------------------------------------------
@@ -731,9 +725,7 @@ Public Class LinksService
         If GET_ISXIAAdmin() = False Then Throw New ApplicationException("Only XIA Administrators can use this function.")
 
         'Set up the new XIA Section Object that will be returned to the calling code 
-        Dim Section As New CALSANEX.XIA.Support.Components.Links.Section
-
-        Return Section
+        Return New CALSANEX.XIA.Support.Components.Links.Section
 
     End Function
 

@@ -47,8 +47,7 @@ Namespace ASP
         ''' </summary>
         Protected Overrides ReadOnly Property SupportAutoEvents() As Boolean
             Get
-                Dim result As Boolean = False
-                Return result
+                Return False
             End Get
         End Property
 
@@ -57,8 +56,7 @@ Namespace ASP
             Dim title As New HtmlTitle()
             Dim parser As IParserAccessor = title
             parser.AddParsedSubObject(New LiteralControl("CALSANEX Solutions - XIA Links"))
-            Dim result As HtmlTitle = title
-            Return result
+            Return title
         End Function
 
         <DebuggerNonUserCode()>
@@ -69,21 +67,17 @@ Namespace ASP
             link.Href = "css/calsanex.css"
             CType(link, IAttributeAccessor).SetAttribute("rel", "stylesheet")
             CType(link, IAttributeAccessor).SetAttribute("type", "text/css")
-            Dim result As HtmlLink = link
-            Return result
+            Return link
         End Function
 
         <DebuggerNonUserCode()>
         Private Function BuildHeadControl() As HtmlHead
             Dim head As New HtmlHead("head")
-            Dim title As HtmlTitle = BuildTitleControl()
             Dim parser As IParserAccessor = head
             ' Children render in the order added, so the title comes before the stylesheet link.
-            parser.AddParsedSubObject(title)
-            Dim link As HtmlLink = BuildStylesheetLinkControl()
-            parser.AddParsedSubObject(link)
-            Dim result As HtmlHead = head
-            Return result
+            parser.AddParsedSubObject(BuildTitleControl())
+            parser.AddParsedSubObject(BuildStylesheetLinkControl())
+            Return head
         End Function
 
         <DebuggerNonUserCode()>
@@ -99,8 +93,7 @@ Namespace ASP
             link.NavigateUrl = "~/Default.aspx"
             Dim parser As IParserAccessor = link
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        <img style=""border: none;"" src=""images/common/xialogo.jpg"" alt=""XIA Server Logo"" />" & vbCrLf & "                    "))
-            Dim result As HyperLink = link
-            Return result
+            Return link
         End Function
 
         <DebuggerNonUserCode()>
@@ -111,8 +104,7 @@ Namespace ASP
             lbl.ID = "lblAccountInfo"
             ' This placeholder shows unless code sets Text at run time.
             lbl.Text = "[DYNAMIC]"
-            Dim result As Label = lbl
-            Return result
+            Return lbl
         End Function
 
         <DebuggerNonUserCode()>
@@ -122,8 +114,7 @@ Namespace ASP
             lbl.ApplyStyleSheetSkin(Me)
             lbl.ID = "lblVersionID"
             lbl.Text = ""
-            Dim result As Label = lbl
-            Return result
+            Return lbl
         End Function
 
         <DebuggerNonUserCode()>
@@ -137,8 +128,7 @@ Namespace ASP
             ' absMiddle is not a typed Image property, so it is passed through as a raw attribute.
             CType(img, IAttributeAccessor).SetAttribute("align", "absMiddle")
             img.AlternateText = "Globe Icon"
-            Dim result As Image = img
-            Return result
+            Return img
         End Function
 
         <DebuggerNonUserCode()>
@@ -149,8 +139,7 @@ Namespace ASP
             ' No NavigateUrl or text is set here. The address users must enter appears only if
             ' code sets them at run time.
             link.ID = "hypXIALinksURL"
-            Dim result As HyperLink = link
-            Return result
+            Return link
         End Function
 
         <DebuggerNonUserCode()>
@@ -163,8 +152,7 @@ Namespace ASP
             link.Target = "_blank"
             Dim parser As IParserAccessor = link
             parser.AddParsedSubObject(New LiteralControl("XIA Links Web Service"))
-            Dim result As HyperLink = link
-            Return result
+            Return link
         End Function
 
         <DebuggerNonUserCode()>
@@ -176,8 +164,7 @@ Namespace ASP
             link.Target = "_blank"
             Dim parser As IParserAccessor = link
             parser.AddParsedSubObject(New LiteralControl("XIA Links Client"))
-            Dim result As HyperLink = link
-            Return result
+            Return link
         End Function
 
         <DebuggerNonUserCode()>
@@ -192,29 +179,21 @@ Namespace ASP
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(0, 318, True))
             ' The order of additions is the render order. The literals open and close table cells
             ' around the controls, so moving one breaks the markup.
-            Dim homeLink As HyperLink = __BuildControlhypXIAHome()
-            parser.AddParsedSubObject(homeLink)
+            parser.AddParsedSubObject(__BuildControlhypXIAHome())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                </td>" & vbCrLf & "                <td style=""text-align: right; vertical-align: bottom;"">" & vbCrLf & "                    <div style=""padding: 10px; color: #EEEEEE;"">" & vbCrLf & "                        "))
-            Dim accountLabel As Label = __BuildControllblAccountInfo()
-            parser.AddParsedSubObject(accountLabel)
+            parser.AddParsedSubObject(__BuildControllblAccountInfo())
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(318, 403, True))
-            Dim versionLabel As Label = __BuildControllblVersionID()
-            parser.AddParsedSubObject(versionLabel)
+            parser.AddParsedSubObject(__BuildControllblVersionID())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                </td>" & vbCrLf & "            </tr>" & vbCrLf & "        </table>" & vbCrLf & "    " & vbCrLf & "        <div style=""padding: 20px;"">" & vbCrLf & "    " & vbCrLf & "            <h3>" & vbCrLf & "                "))
-            Dim homeImage As Image = __BuildControlimgHome()
-            parser.AddParsedSubObject(homeImage)
+            parser.AddParsedSubObject(__BuildControlimgHome())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                Welcome to XIA Links Server" & vbCrLf & "            </h3><br />" & vbCrLf & "            XIA Links is access via the XIA Links Client Application. Please configure your XIA Links Client to use this Address <br />" & vbCrLf & "            "))
-            Dim linksUrlLink As HyperLink = __BuildControlhypXIALinksURL()
-            parser.AddParsedSubObject(linksUrlLink)
+            parser.AddParsedSubObject(__BuildControlhypXIALinksURL())
             parser.AddParsedSubObject(New LiteralControl("<br />" & vbCrLf & "            " & vbCrLf & "            <br /><br /><br />" & vbCrLf & "            <h3><img src=""images/home/keyboard.jpg"" align=""absMiddle"" style=""margin-right: 5px;"" /> Programming API</h3><br />" & vbCrLf & "            To view the XIA Links API please goto <br />" & vbCrLf & "            "))
-            Dim apiLink As HyperLink = __BuildControlhypXIAAPIURL()
-            parser.AddParsedSubObject(apiLink)
+            parser.AddParsedSubObject(__BuildControlhypXIAAPIURL())
             parser.AddParsedSubObject(New LiteralControl("<br />" & vbCrLf & " " & vbCrLf & "            <br /><br /><br />" & vbCrLf & "            <h3><img src=""images/home/setup.jpg"" align=""absMiddle"" /> Install the Links Client</h3><br />" & vbCrLf & "            To install the XIA Links client please goto <br />" & vbCrLf & "            "))
-            Dim clientLink As HyperLink = __BuildControlhypXIALinksClient()
-            parser.AddParsedSubObject(clientLink)
+            parser.AddParsedSubObject(__BuildControlhypXIALinksClient())
             parser.AddParsedSubObject(New LiteralControl("<br />" & vbCrLf & " " & vbCrLf & "            " & vbCrLf & "            <br /><br />" & vbCrLf & "            For more information please see the XIA Links Documentation                   " & vbCrLf & "        " & vbCrLf & "        </div>" & vbCrLf & vbCrLf & vbCrLf & "    </div>" & vbCrLf & "    "))
-            Dim result As HtmlForm = form
-            Return result
+            Return form
         End Function
 
         <DebuggerNonUserCode()>
@@ -223,11 +202,9 @@ Namespace ASP
             InitializeCulture()
             Dim parser As IParserAccessor = ctrl
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbCrLf & "<!DOCTYPE html PUBLIC ""-//W3C//DTD XHTML 1.0 Transitional//EN"" ""http://www.w3.org/TR/xhtml1/DTD/xhtml1-transitional.dtd"">" & vbCrLf & vbCrLf & "<html xmlns=""http://www.w3.org/1999/xhtml"">" & vbCrLf))
-            Dim head As HtmlHead = BuildHeadControl()
-            parser.AddParsedSubObject(head)
+            parser.AddParsedSubObject(BuildHeadControl())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbCrLf & "<body>" & vbCrLf & "    "))
-            Dim form As HtmlForm = __BuildControlfrmMaster()
-            parser.AddParsedSubObject(form)
+            parser.AddParsedSubObject(__BuildControlfrmMaster())
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "</body>" & vbCrLf & "</html>" & vbCrLf))
         End Sub
 
@@ -246,8 +223,7 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Public Overrides Function GetTypeHashCode() As Integer
-            Dim hash As Integer = -507442944
-            Return hash
+            Return -507442944
         End Function
 
         <DebuggerNonUserCode()>
