@@ -37,14 +37,11 @@ Imports System.Windows.Forms
 
         ' "/LM/W3SVC/1" becomes "1". The stripped string is what the IIS paths later use.
         Me.TargetSite = Me.TargetSite.Replace("/LM/W3SVC/", "")
-        Dim intTmp As Integer
-
-
-        Dim TmpString As String = Me.TargetSite
+        Dim SiteNumber As Integer
 
         ' This only validates that the site is numeric. If TARGETSITE is missing, the Replace
         ' above fails first.
-        If Integer.TryParse(TmpString, intTmp) = False Then
+        If Integer.TryParse(Me.TargetSite, SiteNumber) = False Then
             Throw New ApplicationException("The installer could not determine the IIS Site number from the TargetSite " & Me.TargetSite)
         End If
 
@@ -178,18 +175,18 @@ Imports System.Windows.Forms
     End Sub
 
     Private Function GetAppPoolUser() As String
-        Dim TmpPoolIdentityType As String
+        Dim PoolIdentityType As String
         Try
             ' With no pool id, "" is returned and callers fall back to ASPNET.
             If Me.AppPoolID = "" Then Return ""
             Dim AppPoolEntry As New DirectoryEntry("IIS://" & System.Environment.MachineName & "/W3SVC/AppPools/" & Me.AppPoolID)
 
-            TmpPoolIdentityType = AppPoolEntry.Properties("AppPoolIdentityType").Value.ToString()
+            PoolIdentityType = AppPoolEntry.Properties("AppPoolIdentityType").Value.ToString()
             ' 0 = LocalSystem, 1 = LocalService, 2 = NetworkService
             ' 3 = SpecificUser, then 'WAMUserName' has to be used
             ' 4 = ApplicationPoolIdentity - user is 'IIS APPPOOL\MyAppPool'
 
-            Select Case AppPoolEntry.Properties("AppPoolIdentityType").Value.ToString()
+            Select Case PoolIdentityType
 
                 Case "0"
                     ' 'NT AUTHORITY\SYSTEM'.
@@ -206,7 +203,7 @@ Imports System.Windows.Forms
                     ' A pool named "Links" gives "IIS AppPool\Links".
                     Return "IIS AppPool\" & Me.AppPoolID
                 Case Else
-                    Throw New ApplicationException("Unknown AppPoolIdentityType: " & AppPoolEntry.Properties("AppPoolIdentityType").Value.ToString)
+                    Throw New ApplicationException("Unknown AppPoolIdentityType: " & PoolIdentityType)
             End Select
 
         Catch ex As Exception
@@ -236,12 +233,12 @@ Imports System.Windows.Forms
 
             If bGroupExists = False Then
 
-                Dim SourceEntry As DirectoryEntry = New DirectoryEntry("WinNT://" & System.Environment.MachineName & ",Computer")
-                Dim TargetEntry As DirectoryEntry = SourceEntry.Children.Add(XIAAdminGroupName, "group")
+                Dim ComputerEntry As DirectoryEntry = New DirectoryEntry("WinNT://" & System.Environment.MachineName & ",Computer")
+                Dim GroupEntry As DirectoryEntry = ComputerEntry.Children.Add(XIAAdminGroupName, "group")
 
 
-                TargetEntry.Properties("description").Value = "Users can manage the XIA Links System on this Server"
-                TargetEntry.CommitChanges()
+                GroupEntry.Properties("description").Value = "Users can manage the XIA Links System on this Server"
+                GroupEntry.CommitChanges()
                 Context.LogMessage("User Group " & XIAAdminGroupName & " created")
             Else
                 ' An existing group is left untouched, including its description and members.
