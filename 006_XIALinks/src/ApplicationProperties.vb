@@ -171,7 +171,7 @@ Public Class ApplicationProperties
         End If
 
         ' Example: ID 7 shows as "A0007". PadLeft never truncates, so ID 12345 shows as "A12345".
-        Me.txtApplicationID.Text = "A" & Me.oApplication.ClientApplication.ApplicationID.ToString.PadLeft(4, Char.Parse("0"))
+        Me.txtApplicationID.Text = "A" & Me.oApplication.ClientApplication.ApplicationID.ToString.PadLeft(4, "0"c)
 
     End Sub
     ''' <summary>
@@ -216,7 +216,6 @@ Public Class ApplicationProperties
         Me.oApplication.ClientApplication.ApplicationDescription = Me.txtApplicationDescription.Text
 
         If Me.cboSection.SelectedIndex = 0 Then
-            Me.oApplication.ClientApplication.SectionID = 0
             Me.oApplication.ClientApplication.SectionID = 0
         Else
             Me.oApplication.ClientApplication.SectionID = XIAShared.oXIALinksService.GET_SectionIDByName(Me.cboSection.SelectedItem.ToString)
@@ -471,8 +470,7 @@ Public Class ApplicationProperties
             Dim oIcon As Icon = IconExtraction.GetLargeIcon(Me.txtSpecificIconPath.Text)
             Me.imglApplication.Images.Add(oIcon)
             oIcon.Dispose()
-            Dim oItem As ListViewItem
-            oItem = Me.lvPreviewIcon.Items.Add(Me.txtApplicationName.Text, 0)
+            Me.lvPreviewIcon.Items.Add(Me.txtApplicationName.Text, 0)
         Catch ex As Exception
             MessageBox.Show("Cannot Preview this Icon: " & ex.Message, "Cannot Preview Icon", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try

@@ -68,19 +68,15 @@ Public Class FormSupport
         Dim oBits() As Byte = Convert.FromBase64String(ImageBase64)
         ' The stream is left open because GDI+ reads from it for the life of the returned image.
         Dim oMemoryStream As New MemoryStream(oBits)
-        Dim oImage As Image = Drawing.Image.FromStream(oMemoryStream)
-        Return oImage
+        Return Drawing.Image.FromStream(oMemoryStream)
     End Function
 
     Public Shared Function ImageToBase64(ByVal oImage As Drawing.Image) As String
-        Dim ReturnValue As String = ""
-
         Dim oMemoryStream As New MemoryStream
         ' PNG is always written, whatever the source format, so ImageFromBase64 can read the text
         ' back.
         oImage.Save(oMemoryStream, Imaging.ImageFormat.Png)
-        ReturnValue = Convert.ToBase64String(oMemoryStream.ToArray)
-        Return ReturnValue
+        Return Convert.ToBase64String(oMemoryStream.ToArray)
 
     End Function
 

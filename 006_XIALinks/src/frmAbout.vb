@@ -9,9 +9,9 @@ Public Class frmAbout
 #Region " Private Subs "
 
     Private Sub AddItem(ByVal Item As String, ByVal Value As String)
-        Dim oSubItem As ListViewItem
-        oSubItem = lvAbout.Items.Add(Item)
-        oSubItem.SubItems.Add(Value)
+        Dim oItem As ListViewItem
+        oItem = lvAbout.Items.Add(Item)
+        oItem.SubItems.Add(Value)
     End Sub
 
     Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -23,8 +23,8 @@ Public Class frmClientConfiguration
             reg = Registry.LocalMachine.OpenSubKey("SOFTWARE\CALSANEX Solutions\XIALinks")
             ' A missing key or value throws here and is swallowed, so the fields keep the blank
             ' defaults set above. A missing address also skips reading EnableLargeText.
-            Me.txtXIAURL.Text = CStr(reg.GetValue("XIALinksServerAddress").ToString)
-            If CStr(reg.GetValue("EnableLargeText").ToString) = "1" Then
+            Me.txtXIAURL.Text = reg.GetValue("XIALinksServerAddress").ToString
+            If reg.GetValue("EnableLargeText").ToString = "1" Then
                 Me.chkUseLargeFonts.Checked = True
             End If
         Catch ex As Exception

@@ -34,7 +34,7 @@ Public Class frmHomePageProperties
         Sections = XIAShared.oXIALinksService.GET_Sections
 
         For counter = 0 To Sections.Length - 1
-            oSection = CType(Sections(counter), Section)
+            oSection = Sections(counter)
             intSection = cboDefaultSection.Items.Add(New SectionItem(oSection.SectionName, oSection.SectionID))
             ' A loaded section whose ID is 0 or 1 overrides the fixed entry chosen above, because
             ' the last match wins.

@@ -71,19 +71,19 @@ Public Class frmMachineTarget
         txtMachineAccounts.AppendText(Environment.NewLine)
       End If
 
-      Dim userAccount As String
-      Dim userName As String
+      Dim machineAccount As String
+      Dim machineName As String
 
-      For Each userAccount In oAccountBrowser.AccountsSelected
-        userName = userAccount
-        If userName.Contains("\") Then
+      For Each machineAccount In oAccountBrowser.AccountsSelected
+        machineName = machineAccount
+        If machineName.Contains("\") Then
           ' Keeps only the part after the first backslash, e.g. "DOMAIN\PC01$" becomes "PC01$".
-          userName = userName.Split(New String() {"\"}, StringSplitOptions.None)(1)
+          machineName = machineName.Split(New String() {"\"}, StringSplitOptions.None)(1)
         End If
 
         ' Every "$" is removed, not only a trailing one.
-        userName = userName.Replace("$", String.Empty)
-        txtMachineAccounts.AppendText(userName & Environment.NewLine)
+        machineName = machineName.Replace("$", String.Empty)
+        txtMachineAccounts.AppendText(machineName & Environment.NewLine)
       Next
     End If
   End Sub

@@ -536,7 +536,7 @@ Partial Public Class frmMaster
         If e.KeyCode = Keys.Delete AndAlso IsXIAAdmin Then
             DeleteApplication()
         End If
-        If e.KeyCode = Keys.Return Or e.KeyCode = Keys.Return Then
+        If e.KeyCode = Keys.Return Then
             StartApplication()
         End If
     End Sub
@@ -612,7 +612,7 @@ Partial Public Class frmMaster
             Dim iApplicationID As Integer = CType(lvApplications.SelectedItems(0).Tag, Integer)
             ' Every listed Tag is expected to exist in MyApplications. FindApplicationByID returns
             ' Nothing otherwise, and the next line would throw.
-            Dim oVertex As XIALinksService.ClientApplication = FindApplicationByID(iApplicationID)
+            Dim oClientApplication As XIALinksService.ClientApplication = FindApplicationByID(iApplicationID)
 
             apRemoveApplication.Enabled = True
             apEditApplication.Enabled = True
@@ -621,9 +621,9 @@ Partial Public Class frmMaster
             ctxmApplication_CopyPermissions.Enabled = True
             ctxmApplication_Edit.Enabled = True
             ctxmApplication_Duplicate.Enabled = True
-            lblApplicationName.Text = oVertex.ApplicationName
-            txtApplicationDescription.Text = oVertex.ApplicationDescription.Replace(Char.ConvertFromUtf32(10), Environment.NewLine)
-            pbCurrentIcon.Image = imglApplications.Images(oVertex.IconIndex)
+            lblApplicationName.Text = oClientApplication.ApplicationName
+            txtApplicationDescription.Text = oClientApplication.ApplicationDescription.Replace(Char.ConvertFromUtf32(10), Environment.NewLine)
+            pbCurrentIcon.Image = imglApplications.Images(oClientApplication.IconIndex)
         End If
     End Sub
 
@@ -631,8 +631,8 @@ Partial Public Class frmMaster
 
 #Region "Start"
     Private Function FindApplicationByID(ByVal ApplicationID As Integer) As XIALinksService.ClientApplication
-        For Each oVertex As XIALinksService.ClientApplication In MyApplications.Applications
-            If oVertex.ApplicationID = ApplicationID Then Return oVertex
+        For Each oClientApplication As XIALinksService.ClientApplication In MyApplications.Applications
+            If oClientApplication.ApplicationID = ApplicationID Then Return oClientApplication
         Next
 
         ' This returns Nothing when the ID is not cached, whereas FindApplicationIndex throws.
@@ -721,17 +721,17 @@ Partial Public Class frmMaster
         End If
 
         Dim iApplicationID As Integer = CType(lvApplications.SelectedItems(0).Tag, Integer)
-        Dim oVertex As XIALinksService.ClientApplication = FindApplicationByID(iApplicationID)
+        Dim oClientApplication As XIALinksService.ClientApplication = FindApplicationByID(iApplicationID)
 
         Dim bRepairRendered As Boolean = False
 
         ' Repair is offered to admins, or to a user whose current principal is in any role listed
         ' in RepairUsers.
-        If oVertex.RepairEnabled Then
+        If oClientApplication.RepairEnabled Then
             If IsXIAAdmin Then
                 bRepairRendered = True
             Else
-                For Each _User As String In oVertex.RepairUsers
+                For Each _User As String In oClientApplication.RepairUsers
                     If Threading.Thread.CurrentPrincipal.IsInRole(_User) Then
                         bRepairRendered = True
                         Exit For
@@ -803,8 +803,8 @@ Partial Public Class frmMaster
     ''' </summary>
     Private Function FindApplicationIndex(ByVal ApplicationID As Integer) As Integer
         Dim i As Integer = 0
-        For Each oVertex As XIALinksService.ClientApplication In MyApplications.Applications
-            If oVertex.ApplicationID = ApplicationID Then
+        For Each oClientApplication As XIALinksService.ClientApplication In MyApplications.Applications
+            If oClientApplication.ApplicationID = ApplicationID Then
                 Return i
             End If
             i += 1

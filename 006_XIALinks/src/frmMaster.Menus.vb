@@ -148,18 +148,18 @@ Partial Public Class frmMaster
     Private Sub ctxmMenuTree_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ctxmMenuTree.Opening
 
         Dim StrID As String = tvMenuTree.SelectedNode.Tag.ToString
-        Dim bDoubleID As Boolean
+        Dim bIsSectionID As Boolean
         Dim iID As Integer = 0
-        bDoubleID = Integer.TryParse(StrID, iID)
+        bIsSectionID = Integer.TryParse(StrID, iID)
 
         ' An ID of 0 is treated like a non-numeric tag: Delete and Properties stay disabled for
         ' that node.
-        If bDoubleID AndAlso CInt(tvMenuTree.SelectedNode.Tag) = 0 Then
-            bDoubleID = False
+        If bIsSectionID AndAlso CInt(tvMenuTree.SelectedNode.Tag) = 0 Then
+            bIsSectionID = False
         End If
 
-        ctxmMenuTree_DeleteSection.Enabled = bDoubleID
-        ctxmMenuTree_Properties.Enabled = bDoubleID
+        ctxmMenuTree_DeleteSection.Enabled = bIsSectionID
+        ctxmMenuTree_Properties.Enabled = bIsSectionID
 
     End Sub
 #End Region
@@ -179,14 +179,11 @@ Partial Public Class frmMaster
             dlg.Title = "Browse for Image File"
             Dim newImage As Bitmap = Nothing
             If dlg.ShowDialog() = DialogResult.OK Then
-                Dim iHeight, iWidth As Integer
                 Dim fi As FileInfo = New FileInfo(dlg.FileName)
                 ' Files over 600,000 bytes are rejected before they are loaded.
                 If fi.Length > 600000 Then
                     Throw New ApplicationException("The Cover Image file must not exceed 600Kb in size")
                 End If
-                iWidth = 200
-                iHeight = 200
                 ' The picture is previewed before the user decides. On No, or on any error, the
                 ' image captured before the dialog is put back. The preview is released after
                 ' the choice, which unlocks the file.
@@ -242,8 +239,7 @@ Partial Public Class frmMaster
 
     Private Function ShowConfiguration() As System.Windows.Forms.DialogResult
         frmClientConfiguration.RenderSettings()
-        Dim res As DialogResult = frmClientConfiguration.ShowDialog
-        Return res
+        Return frmClientConfiguration.ShowDialog
     End Function
 
 #End Region
@@ -569,7 +565,7 @@ Partial Public Class frmMaster
             End If
             Dim iSectionID As Integer = CInt(oTreeNode.Tag)
             If iSectionID = 0 Then Exit Sub
-            Me.DoDragDrop(e.Item, DragDropEffects.[Move])
+            Me.DoDragDrop(e.Item, DragDropEffects.Move)
         End If
     End Sub
 

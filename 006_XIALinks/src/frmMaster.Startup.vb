@@ -249,7 +249,6 @@ Partial Public Class frmMaster
     Private Sub InitialRender()
         Try
 
-            Dim ApplicationIndex As Integer
             IsOffline = False
             ShowBusy()
             ' The server address must be resolved before GetSettings calls the service.
@@ -306,7 +305,6 @@ Partial Public Class frmMaster
 
             RenderHomePage()
             Update()
-            ApplicationIndex = 1
             lvApplications.Items.Clear()
             ' The default images are added in a fixed order, so they occupy indexes 0 to 3:
             ' application, globe, open folder, info.

@@ -26,7 +26,7 @@ Partial Public Class frmMaster
 
         If e.Data.GetDataPresent("System.Windows.Forms.TreeNode", False) Then
             Dim tTree As TreeView = CType(sender, TreeView)
-            Dim otherhalf As TreeNode
+            Dim draggedNode As TreeNode
             Dim newSectionID As Integer
             Dim iNewSectionParentID As Integer
 
@@ -35,22 +35,22 @@ Partial Public Class frmMaster
             Dim dropPoint As Point = tTree.PointToClient(loc)
 
             Dim droppedNode As TreeNode = CType(sender, TreeView).GetNodeAt(dropPoint)
-            otherhalf = CType(e.Data.GetData("System.Windows.Forms.TreeNode"), TreeNode)
+            draggedNode = CType(e.Data.GetData("System.Windows.Forms.TreeNode"), TreeNode)
 
             If droppedNode Is Nothing Then Exit Sub 'Dropped onto empty space: nothing to do
 
-            If Not otherhalf.TreeView Is droppedNode.TreeView Then Exit Sub 'Dropped into other treeview: lets get outta there
+            If Not draggedNode.TreeView Is droppedNode.TreeView Then Exit Sub 'Dropped into other treeview: lets get outta there
 
-            If Not otherhalf Is droppedNode Then
+            If Not draggedNode Is droppedNode Then
 
                 ' Dropping a section onto its own descendant would make a cycle, so it is refused.
-                If Not IsChildNode(otherhalf, droppedNode) Then
+                If Not IsChildNode(draggedNode, droppedNode) Then
 
                     Dim oSection As XIALinksService.Section
 
                     ' The dragged node's Tag must hold its section ID as an Integer, or the cast
                     ' throws.
-                    newSectionID = CType(otherhalf.Tag, Integer)
+                    newSectionID = CType(draggedNode.Tag, Integer)
 
                     ' A target whose Tag is not an Integer leaves the parent at 0; a target tagged
                     ' with the Integer 0 cancels the drop.
@@ -65,7 +65,7 @@ Partial Public Class frmMaster
                     End If
 
                     ' Dropping onto the current parent changes nothing and makes no service call.
-                    If Not otherhalf.Parent Is droppedNode Then
+                    If Not draggedNode.Parent Is droppedNode Then
 
                         ' The service is updated before the tree, so a failed call leaves the tree
                         ' unchanged.
@@ -75,10 +75,10 @@ Partial Public Class frmMaster
 
                         ' The copy is added before the original is removed; the clone carries the
                         ' subtree and Tag.
-                        droppedNode.Nodes.Add(CType(otherhalf.Clone(), TreeNode))
+                        droppedNode.Nodes.Add(CType(draggedNode.Clone(), TreeNode))
                         droppedNode.ExpandAll()
 
-                        otherhalf.Remove()
+                        draggedNode.Remove()
 
                         ' Sorts the whole tree by node text.
                         tvMenuTree.TreeViewNodeSorter = New NodeSorter
@@ -121,17 +121,17 @@ Partial Public Class frmMaster
             Dim loc As New Point(e.X, e.Y)
             Dim clientPoint As Point = tTree.PointToClient(loc)
 
-            Dim targetBox As TreeNode = CType(sender, TreeView).GetNodeAt(clientPoint)
+            Dim targetNode As TreeNode = CType(sender, TreeView).GetNodeAt(clientPoint)
 
             ' Over empty space the last highlight stays in place.
-            If Not targetBox Is Nothing Then
+            If Not targetNode Is Nothing Then
                 If Me.CurrentHoverNode IsNot Nothing Then
                     Me.CurrentHoverNode.BackColor = Color.White
                 End If
 
-                targetBox.BackColor = Color.FromArgb(230, 230, 255)
+                targetNode.BackColor = Color.FromArgb(230, 230, 255)
 
-                Me.CurrentHoverNode = targetBox
+                Me.CurrentHoverNode = targetNode
             End If
 
         End If

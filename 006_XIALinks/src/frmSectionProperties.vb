@@ -48,8 +48,8 @@ Public Class frmSectionProperties
         Next
 
 
-        'Display the application ID
-        Me.DisplayApplicationID()
+        'Display the section ID
+        Me.DisplaySectionID()
 
         'Effectively reset the form's dirty flag
         Me.btnApply.Enabled = False
@@ -98,7 +98,7 @@ Public Class frmSectionProperties
             oSection.SectionID = XIAShared.oXIALinksService.DO_CreateSection(oSection)
 
             'Update the display with our new ID
-            Me.DisplayApplicationID()
+            Me.DisplaySectionID()
         Else
             'The SectionID is current for this Section so just update the existing
             XIAShared.oXIALinksService.SET_Section(oSection)
@@ -166,13 +166,13 @@ Public Class frmSectionProperties
 
     End Sub
 
-    Private Sub DisplayApplicationID()
-        'Display the application ID if it is present
+    Private Sub DisplaySectionID()
+        'Display the section ID if it is present
         '-------------------------------------------
         If oSection.SectionID <> 0 Then
             ' The ID is padded to four digits with an "S" prefix, e.g. 42 gives "S0042". Longer
             ' IDs are not cut, e.g. 12345 gives "S12345".
-            Me.txtSectionID.Text = "S" & oSection.SectionID.ToString.PadLeft(4, Char.Parse("0"))
+            Me.txtSectionID.Text = "S" & oSection.SectionID.ToString.PadLeft(4, "0"c)
         End If
 
     End Sub
